@@ -54,7 +54,7 @@ namespace eFatura
                     }
                 }
             }
-            closeOnStart = true;
+            closeOnStart = args.Count() > 1;
         }
 
         void exportSmartCardsToFile(string exportFileName)
