@@ -96,3 +96,5 @@ printf 'PEP0001 ...\r\nPEP0002 ...\r\nPEP0003 ...\r\n' > 'C:\EFATURA\FATURA.TXT'
 mkdir -p C:/BILGI/DSOFT70
 ln -s "$programs/Dsoftw" C:/BILGI/DSOFT70/Dsoftw
 ln -s "$programs/Dsoftw" 'C:\BILGI\DSOFT70\Dsoftw'
+# The other four tools' sample data (MC, Micros, Mikro, Trendyol).
+sh "$here/make-sample-data-more.sh" .
