@@ -3,7 +3,6 @@ using System.Linq;
 using System.Text;
 using System.Data.SqlClient;
 using System.Windows.Forms;
-using MessagingToolkit.QRCode.Codec;
 using System.Data;
 using DevExpress.XtraEditors;
 using Microsoft.Office.Interop.Excel;

@@ -262,7 +262,7 @@ namespace EFatura
 
         private void navGIBMusteriSorgula_LinkClicked(object sender, NavBarLinkEventArgs e)
         {
-            mukellefSorgula gf = new mukellefSorgula();
+            manuelGondermeSorgula gf = new manuelGondermeSorgula();
             menuGoster(gf);
         }
 

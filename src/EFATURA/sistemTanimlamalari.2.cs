@@ -90,5 +90,31 @@ namespace EFatura
             }
         }
 
+        private System.ComponentModel.IContainer components = null;
+
+        public sistemTanimlamalari()
+        {
+            InitializeComponent();
+        }
+
+        private void sistemTanimlamalari_Load(object sender, EventArgs e)
+        {
+        }
+
+        private void sistemTanimlamalari_KeyDown(object sender, KeyEventArgs e)
+        {
+        }
+
+        private void btnKaydet_Click(object sender, EventArgs e)
+        {
+        }
+
+        private void btnSistemGuncelle_Click(object sender, EventArgs e)
+        {
+        }
+
+        public void sistemGuncelle(bool ilkKurulum)
+        {
+        }
     }
 }

@@ -8,7 +8,6 @@ using DevExpress.XtraGrid.Views.Base;
 using DevExpress.XtraGrid.Columns;
 using DevExpress.XtraGrid;
 using DevExpress.XtraEditors.Controls;
-using MessagingToolkit.QRCode;
 using System.Data.SqlClient;
 using DevExpress.XtraTab;
 

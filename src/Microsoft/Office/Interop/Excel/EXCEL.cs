@@ -150,4 +150,84 @@ namespace Microsoft.Office.Interop.Excel
         get;
     }
     }
+
+    // Summary:
+    //     Represents the entire Excel application.
+    [Guid("000208D5-0000-0000-C000-000000000046")]
+    [TypeIdentifier]
+    [ComImport]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    public interface Application
+    {
+        // Summary:
+        //     Determines whether the application is visible. Read/write.
+        bool Visible
+        {
+            [DispId(558)]
+            get;
+            [DispId(558)]
+            [param: In]
+            set;
+        }
+
+        // Summary:
+        //     Returns a Workbooks collection that represents all the open workbooks. Read-only.
+        Workbooks Workbooks
+        {
+            [DispId(572)]
+            [return: MarshalAs(UnmanagedType.Interface)]
+            get;
+        }
+    }
+
+    // Summary:
+    //     Represents a Microsoft Excel workbook.
+    [Guid("000208DA-0000-0000-C000-000000000046")]
+    [TypeIdentifier]
+    [ComImport]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    public interface Workbook
+    {
+        // Summary:
+        //     Returns a Sheets collection that represents all the worksheets in the workbook.
+        //     Read-only.
+        Sheets Worksheets
+        {
+            [DispId(494)]
+            [return: MarshalAs(UnmanagedType.Interface)]
+            get;
+        }
+    }
+
+    // Summary:
+    //     A collection of all the sheets in the specified or active workbook.
+    [Guid("000208D7-0000-0000-C000-000000000046")]
+    [TypeIdentifier]
+    [ComImport]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    public interface Sheets : IEnumerable
+    {
+        // Summary:
+        //     Returns a single sheet from the collection, by its index (from 1) or name.
+        [IndexerName("_Default")]
+        object this[[In][MarshalAs(UnmanagedType.Struct)] object Index] { [DispId(0)] [return: MarshalAs(UnmanagedType.IDispatch)] get; }
+    }
+
+    // Summary:
+    //     Represents a worksheet.
+    [Guid("000208D8-0000-0000-C000-000000000046")]
+    [TypeIdentifier]
+    [ComImport]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    public interface Worksheet
+    {
+        // Summary:
+        //     Returns a Range object that represents all the cells on the worksheet. Read-only.
+        Range Cells
+        {
+            [DispId(238)]
+            [return: MarshalAs(UnmanagedType.Interface)]
+            get;
+        }
+    }
 }

@@ -1,0 +1,8 @@
+using System.Windows.Forms;
+
+namespace EFatura
+{
+    public class frmKurulum : Form
+    {
+    }
+}
