@@ -367,7 +367,6 @@ Public Class MIKRO_MUHASEBEFIS
                 İşlem.Text = "FişNo-TakipNo:" & no & "-" & fisbelgeno
                 İşlem.Refresh()
             End If
-            i = i + 1
             ' The next row gets the next fiş number, so every row in a run has a distinct number
             ' starting from SONFISNO1.
             fisnosayac = fisnosayac + 1
