@@ -436,6 +436,10 @@ Public Class Form1
                     verikapakfisno = verifisno
                     yenisicaklik = CSng(veri2tutar)
                     veritoplamtutar = veritoplamtutar + CDbl(yenisicaklik.ToString("N"))
+                    ' veriyek still holds the last header's payment: take this document's own.
+                    For Each belge As DataGridViewRow In liste.Rows
+                        If CStr(belge.Cells(0).Value) = verifisno Then veriyek = belge.Cells(10).Value.ToString
+                    Next
                     veribilgi2 = "Ödeme Şekli:" & veriyek & " - " & veritoplamtutar & " Kapak/Kupon Alınmıştır."
                     veribilgi2 = Mid(veribilgi2, 1, 60)
 

@@ -91,10 +91,10 @@ Public Class Form4
 
             sutun = 0
 
-            ' Page one draws grid rows 1 to 4, one receipt every 290 units down (offsets 0, 290,
-            ' 580, 870, in hundredths of an inch). The grid needs at least five rows or Item
+            ' Page one draws grid rows 0 to 3, one receipt every 290 units down (offsets 0, 290,
+            ' 580, 870, in hundredths of an inch). The grid needs at least four rows or Item
             ' throws.
-            For satir = 1 To 4
+            For satir = 0 To 3
                 Dim tarih As String = liste.Item(0, satir).Value
                 Dim Mak As String = liste.Item(1, satir).Value
                 Dim ünv As String = liste.Item(2, satir).Value
@@ -175,13 +175,14 @@ Public Class Form4
                 If Sayfa = 1 + kactane Then
                     Dim satır As Integer
                     HangiSayfa = 0
-                    ' Page Sayfa = 1 + kactane draws rows kactane*5 through kactane*5+5 inclusive,
-                    ' which is six receipts. For kactane 1 that is rows 5 to 10.
-                    Evvel = kactane * 5
-                    Dim Sonra As Integer = Evvel + 5
-                    ' The job ends without drawing this page once its last row index reaches the
-                    ' row count. With 12 rows, kactane 2 gives Sonra 15 and stops here.
-                    If Sonra >= BelgeSayısı.Text Then
+                    ' Page Sayfa = 1 + kactane draws rows kactane*4 through kactane*4+3 inclusive,
+                    ' four receipts like page one. For kactane 1 that is rows 4 to 7.
+                    Evvel = kactane * 4
+                    Dim Sonra As Integer = Evvel + 3
+                    ' A last page that is not full draws the rows left; a page with no row left ends
+                    ' the job without drawing.
+                    If Sonra >= BelgeSayısı.Text Then Sonra = BelgeSayısı.Text - 1
+                    If Evvel >= BelgeSayısı.Text Then
                         Sayfa = 1
                         e.HasMorePages = False
                         Exit Sub
@@ -262,8 +263,9 @@ Public Class Form4
 
                     Next
                     HangiSayfa = 0
-                    Sayfa = Sayfa + 1
-                    e.HasMorePages = True
+                    ' The page holding the last row ends the job, with no blank page after it.
+                    e.HasMorePages = Sonra + 1 < BelgeSayısı.Text
+                    Sayfa = If(e.HasMorePages, Sayfa + 1, 1)
                     Exit Sub
                 End If
             Next

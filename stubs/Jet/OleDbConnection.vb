@@ -105,7 +105,7 @@ Namespace System.Data.OleDb
                     headers.Add(name)
                     names.Add(name)
                     ' Jet types a column by the majority of its first 8 data rows.
-                    Dim count As New Dictionary(Of String, Integer) From {{"TEXT", 0}, {"REAL", 0}, {"DATETIME", 0}}
+                    Dim count As New Dictionary(Of String, Integer) From {{"TEXT", 0}, {"DOUBLE", 0}, {"DATETIME", 0}}
                     For r = first + 1 To Math.Min(last, first + 8)
                         Dim value = CellValue(sheet.GetRow(r)?.GetCell(c))
                         If value IsNot Nothing Then count(SqlType(value)) += 1
@@ -144,7 +144,7 @@ Namespace System.Data.OleDb
         End Function
 
         Private Shared Function SqlType(value As Object) As String
-            If TypeOf value Is Double Then Return "REAL"
+            If TypeOf value Is Double Then Return "DOUBLE"
             If TypeOf value Is DateTime Then Return "DATETIME"
             Return "TEXT"
         End Function
@@ -180,7 +180,7 @@ Namespace System.Data.OleDb
                         i += 1
                     End While
                     Dim word = sql.Substring(start, i - start), name = Known(word)
-                    If name <> word OrElse names.Contains(word) OrElse (Char.IsDigit(word(0)) AndAlso word.Any(AddressOf Char.IsLetter)) Then
+                    If name <> word OrElse (Char.IsDigit(word(0)) AndAlso word.Any(AddressOf Char.IsLetter)) Then
                         text.Append("[" & name & "]")
                     Else
                         text.Append(word)
@@ -202,10 +202,12 @@ Namespace System.Data.OleDb
 
         Private Shared ReadOnly Turkish As New CultureInfo("tr-TR")
 
+        ' SQLite folds ASCII letters itself; a name that differs from a known one only in Turkish
+        ' letters (ALICI for Alıcı) is replaced by it. Other names, aliases among them, stay.
         Private Function Known(name As String) As String
+            If names.Any(Function(c) String.Equals(c, name, StringComparison.OrdinalIgnoreCase)) Then Return name
             For Each candidate In names
-                If String.Equals(candidate, name, StringComparison.OrdinalIgnoreCase) OrElse
-                   candidate.ToUpper(Turkish) = name.ToUpper(Turkish) Then Return candidate
+                If candidate.ToUpper(Turkish) = name.ToUpper(Turkish) Then Return candidate
             Next
             Return name
         End Function

@@ -1,7 +1,12 @@
+Imports System.Drawing
 Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Reflection
 Imports Mono.Data.Sqlite
+
+' The tools' jobs change the process's current folder and answer dialogs from a process-wide list
+' of open forms: tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' A working folder with the sample data of stubs/Jet/make-sample-data.sh, made the current folder as
 ' the README's start does, with the stand-in programs on PATH. A timer answers the tools' modal
@@ -34,8 +39,11 @@ Friend Class SampleFolder
                 f.Close()
             ElseIf TypeOf f Is PrintPreviewDialog Then
                 Dim preview = f.Controls.OfType(Of PrintPreviewControl)().First()
-                Pages = preview.GetType().GetField("page_infos", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(preview)
-                If Pages IsNot Nothing Then f.Close()
+                Dim infos As PreviewPageInfo() = preview.GetType().GetField("page_infos", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(preview)
+                If infos Is Nothing Then Continue For
+                ' Closing the preview disposes its page images.
+                Pages = infos.Select(Function(p) New PreviewPageInfo(New Bitmap(p.Image), p.PhysicalSize)).ToArray()
+                f.Close()
             ElseIf f.Modal AndAlso f.Text.StartsWith("Print") Then
                 f.DialogResult = DialogResult.OK
             End If
@@ -77,7 +85,7 @@ Public Class JetForm1Tests
             Assert.Equal({"3", "7"}, {form.BelgeSayısı.Text, form.HareketSayısı.Text})
             Assert.Equal("T#C#Kimlik No", form.liste.Columns(5).DataPropertyName)
             Assert.Equal(#7/5/2019#, form.liste.Item(1, 0).Value)
-            Assert.Equal(99.71, form.liste.Item(8, 0).Value)
+            Assert.Equal(99.71, Assert.IsType(Of Double)(form.liste.Item(8, 0).Value))
             Assert.Equal("KAPAK KAMPANYASI", form.liste2.Item(2, 0).Value)
             Assert.Empty(data.Rows(Staging, "SELECT * FROM DSOFT_SFATURAB"))
             form.Close()
@@ -103,7 +111,7 @@ Public Class JetForm1Tests
             Saved(data).Close()
             Assert.Equal("Kayıt işlemi yapıldı.", data.Messages.Last())
             Assert.Equal({
-                "PEP0001|07|05|120 01 001|ÖRNEK BAKKAL|84,5|99,71|||Temsilci:ALİ / Plaka:34 ABC 01-MEHMET YILMAZ|Ödeme Şekli:K.KARTI - 2 Kapak/Kupon Alınmıştır.",
+                "PEP0001|07|05|120 01 001|ÖRNEK BAKKAL|84,5|99,71|||Temsilci:ALİ / Plaka:34 ABC 01-MEHMET YILMAZ|Ödeme Şekli:NAKİT - 2 Kapak/Kupon Alınmıştır.",
                 "PEP0002|07|06|0001234567|DENEME MARKET LTD. ŞTİ.|120|141,6|T|-5,00|Temsilci:VELİ / Plaka:34 XYZ 99-*|Ödeme Şekli:VADELİ",
                 "PEP0003|07|07|11111111110|AYŞE DEMİR|70|75,6|T|-10,00|Temsilci:ALİ / Plaka:34 DEF 02-AHMET KAYA|Ödeme Şekli:K.KARTI"},
                 data.Rows(Staging, "SELECT [Belge No],Ay,Gün,[Cari Kodu],Ünvan1,Toplam,Yekün,
