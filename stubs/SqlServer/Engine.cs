@@ -16,6 +16,9 @@ sealed class Outcome
     public string NewDatabase;          // set by USE
 }
 
+/// <summary>What a connection keeps between batches: its database and the last IDENTITY value it inserted.</summary>
+sealed class SessionState { public string Db = "master"; public long? Identity; }
+
 sealed class Engine
 {
     readonly string dir;
@@ -121,6 +124,13 @@ sealed class Engine
         c.CreateFunction("tsql_add", (object x, object y) => Add(x, y));
         c.CreateFunction("getdate", () => DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture), false);
         c.CreateFunction("len", (string s) => s == null ? (long?)null : s.TrimEnd(' ').Length);
+        c.CreateFunction("charindex", (string a, string b) => a == null || b == null ? (long?)null : Fold(b).IndexOf(Fold(a), StringComparison.Ordinal) + 1);
+        c.CreateFunction("tsql_left", (string a, long n) => a?.Substring(0, (int)Math.Min(Math.Max(n, 0), a.Length)));
+        c.CreateFunction("tsql_right", (string a, long n) => a?.Substring(a.Length - (int)Math.Min(Math.Max(n, 0), a.Length)));
+        c.CreateFunction("tsql_objname", (string a) => a?.Split('.').Last().Trim('[', ']', '"'));
+        c.CreateFunction("year", (string d) => DateTime.TryParse(d, CultureInfo.InvariantCulture, DateTimeStyles.None, out var v) ? v.Year : (long?)null);
+        c.CreateFunction("month", (string d) => DateTime.TryParse(d, CultureInfo.InvariantCulture, DateTimeStyles.None, out var v) ? v.Month : (long?)null);
+        c.CreateFunction("day", (string d) => DateTime.TryParse(d, CultureInfo.InvariantCulture, DateTimeStyles.None, out var v) ? v.Day : (long?)null);
         string d = db.Replace("'", "''");
         const string hide = " substr({0}name,1,7) <> 'sqlite_' AND substr({0}name,1,2) <> '__'";
         Run(c, "CREATE TABLE IF NOT EXISTS __constraints (TABLE_NAME TEXT, CONSTRAINT_NAME TEXT, CONSTRAINT_TYPE TEXT, COLUMN_NAME TEXT, ORDINAL INTEGER)");
@@ -169,28 +179,47 @@ sealed class Engine
 
     // ---------- batches ----------
     /// <summary>Runs a batch for a session whose database is <paramref name="db"/>; stops at the first error.</summary>
-    public void Execute(string sql, Dictionary<string, object> pars, ref string db, Action<Outcome> emit)
+    public void Execute(string sql, Dictionary<string, object> pars, SessionState st, Action<Outcome> emit)
     {
         lock (Lock)
         {
             foreach (var stmt in Translator.Split(Translator.Tokenize(sql)))
             {
-                var o = Statement(stmt, pars ?? new(), ref db);
+                var o = Statement(stmt, pars ?? new(), st);
                 if (o != null) emit(o);
             }
         }
     }
 
-    Outcome Statement(List<Tok> s, Dictionary<string, object> pars, ref string db)
+    /// <summary>@@IDENTITY and SCOPE_IDENTITY() become the last IDENTITY value this connection inserted.</summary>
+    static List<Tok> Identity(List<Tok> toks, long? value)
+    {
+        var res = new List<Tok>();
+        for (int k = 0; k < toks.Count; k++)
+        {
+            var t = toks[k];
+            bool scope = t.Is("SCOPE_IDENTITY") && k + 1 < toks.Count && toks[k + 1].Kind == K.Group && toks[k + 1].Items.Count == 0;
+            if (scope || (t.Kind == K.Param && t.Text.Equals("@@IDENTITY", StringComparison.OrdinalIgnoreCase)))
+            {
+                res.Add(new Tok(K.Num, value?.ToString(CultureInfo.InvariantCulture) ?? "NULL"));
+                if (scope) k++;
+            }
+            else res.Add(t.Kind == K.Group ? Tok.Group(Identity(t.Items, value)) : t);
+        }
+        return res;
+    }
+
+    Outcome Statement(List<Tok> s, Dictionary<string, object> pars, SessionState st)
     {
         string first = s[0].Up, second = s.Count > 1 ? s[1].Up : null;
+        s = Identity(s, st.Identity);
         switch (first)
         {
             case "USE":
                 if (s.Count < 2 || !s[1].IsName) throw new SqlError(102, "Incorrect syntax near 'USE'.");
                 Db(s[1].Text);
-                db = s[1].Text;
-                return new Outcome { NewDatabase = db };
+                st.Db = s[1].Text;
+                return new Outcome { NewDatabase = st.Db };
             case "SET":
                 return null;   // session options (NOCOUNT, DATEFORMAT...) have no SQLite counterpart
             case "CREATE" when second == "DATABASE":
@@ -198,11 +227,19 @@ sealed class Engine
                 File.WriteAllBytes(PathOf(s[2].Text), Array.Empty<byte>());
                 return null;
         }
-        var c = Db(db);
+        var c = Db(st.Db);
         try
         {
             switch (first)
             {
+                case "IF":
+                    int j = s.FindIndex(1, x => x.Kind == K.Ident && Translator.Starters.Contains(x.Text));
+                    if (j < 0) throw new SqlError(102, "Incorrect syntax near '" + Translator.Emit(s.Skip(s.Count - 1)) + "'.");
+                    var cond = Translator.Rewrite(s.GetRange(1, j - 1), n => FindRoutine(c, n));
+                    cond.Insert(0, new Tok(K.Ident, "SELECT CASE WHEN"));
+                    cond.Add(new Tok(K.Ident, "THEN 1 ELSE 0 END"));
+                    var test = Query(c, Translator.Emit(cond), cond, pars, "SELECT");
+                    return (long)test.Rows[0][0] == 1 ? Statement(s.GetRange(j, s.Count - j), pars, st) : null;
                 case "CREATE" when second == "TABLE": CreateTable(c, s); return null;
                 case "CREATE" when second == "FUNCTION": CreateFunction(c, s); return null;
                 case "ALTER" when second == "TABLE": AlterTable(c, s); return null;
@@ -213,6 +250,14 @@ sealed class Engine
             }
             var t = Translator.Rewrite(s.Where(x => !(x.Is("CLUSTERED") || x.Is("NONCLUSTERED"))).ToList(), n => FindRoutine(c, n));
             var o = Query(c, Translator.Emit(t), t, pars, first);
+            if (first == "INSERT" && o.Count > 0)
+            {
+                int k = s[1].Is("INTO") ? 2 : 1;
+                string table = Translator.TableName(s, ref k);
+                var trig = Scalar(c, "SELECT name FROM sqlite_master WHERE type = 'trigger' AND tbl_name = @t COLLATE TR_CI AND substr(name, 1, 11) = '__identity_'", ("@t", table)) as string;
+                if (trig != null)
+                    st.Identity = Scalar(c, "SELECT " + Translator.Quote(trig.Substring(12 + table.Length)) + " FROM " + Translator.Quote(table) + " WHERE rowid = last_insert_rowid()") as long?;
+            }
             if (first == "DROP" && second == "TABLE")
             {
                 int k = 2; if (s[k].Is("IF")) k += 2;

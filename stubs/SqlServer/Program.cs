@@ -37,9 +37,9 @@ static class Program
     /// <summary>Runs a script of batches separated by GO lines, as sqlcmd does.</summary>
     static void Seed(Engine engine, string script)
     {
-        string db = "master";
+        var st = new SessionState();
         foreach (var batch in System.Text.RegularExpressions.Regex.Split(script, @"^\s*GO\s*$", System.Text.RegularExpressions.RegexOptions.Multiline | System.Text.RegularExpressions.RegexOptions.IgnoreCase))
-            if (batch.Trim().Length > 0) engine.Execute(batch, null, ref db, _ => { });
+            if (batch.Trim().Length > 0) engine.Execute(batch, null, st, _ => { });
         Console.WriteLine("seeded");
     }
 }
@@ -51,7 +51,8 @@ sealed class Session
     readonly Engine engine;
     int packetSize = 4096;
     byte packetId;
-    string loginDb = "master", db = "master";
+    string loginDb = "master";
+    readonly SessionState st = new();
     static readonly byte[] Collation = { 0x1F, 0x04, 0xD0, 0x00, 0x00 };   // Turkish_CI_AS: LCID 0x041F, IgnoreCase|IgnoreKana|IgnoreWidth
 
     public Session(TcpClient c, Engine e) { client = c; net = c.GetStream(); engine = e; }
@@ -64,7 +65,7 @@ sealed class Session
             {
                 var (type, reset, data) = ReadMessage();
                 if (data == null) break;
-                if (reset) db = loginDb;
+                if (reset) st.Db = loginDb;
                 switch (type)
                 {
                     case 0x12: PreLogin(); break;
@@ -151,7 +152,7 @@ sealed class Session
             Send(w.Bytes());
             return;
         }
-        loginDb = db = want;
+        loginDb = st.Db = want;
         w.Bytes(EnvString(1, want, "master"));
         w.Bytes(Env(7, Collation, Array.Empty<byte>()));
         w.Bytes(EnvString(4, packetSize.ToString(CultureInfo.InvariantCulture), "4096"));
@@ -216,8 +217,8 @@ sealed class Session
         var w = new W();
         var outcomes = new List<Outcome>();
         SqlError error = null;
-        string dbBefore = db;
-        try { engine.Execute(sql, pars, ref db, outcomes.Add); }
+        string dbBefore = st.Db;
+        try { engine.Execute(sql, pars, st, outcomes.Add); }
         catch (SqlError e) { error = e; }
         catch (Exception e) { error = new SqlError(50000, e.Message); }
         byte done = rpc ? (byte)0xFF : (byte)0xFD;
