@@ -189,6 +189,7 @@ namespace DevExpress.XtraEditors
     // Horizontal = false puts Panel1 above Panel2; SplitterPosition is Panel1's size.
     public class SplitContainerControl : SplitContainer, ISupportInitialize
     {
+        public SplitContainerControl() { FixedPanel = FixedPanel.Panel1; }
         public bool Horizontal
         {
             get { return Orientation == Orientation.Vertical; }
@@ -306,13 +307,14 @@ namespace DevExpress.XtraBars.Ribbon
             base.OnCreateControl();
             foreach (RibbonPageGroup group in Pages.SelectMany(p => p.Groups).Where(g => g.Visible))
             {
-                GroupBox box = new GroupBox { Text = group.Text, AutoSize = true, Height = Height - 10 };
-                FlowLayoutPanel strip = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoSize = true, WrapContents = false };
+                GroupBox box = new GroupBox { Text = group.Text, Height = Height - 10 };
+                FlowLayoutPanel strip = new FlowLayoutPanel { Location = new Point(3, 16), AutoSize = true, WrapContents = false };
                 foreach (BarItem item in group.ItemLinks.Where(i => i.Visibility != BarItemVisibility.Never))
                 {
                     strip.Controls.Add(ItemControl(item));
                 }
                 box.Controls.Add(strip);
+                box.Width = strip.PreferredSize.Width + 6;
                 Controls.Add(box);
             }
         }
@@ -324,7 +326,9 @@ namespace DevExpress.XtraBars.Ribbon
             {
                 ComboBox combo = new ComboBox { Name = item.Name, Width = edit.Width, DropDownStyle = ComboBoxStyle.DropDownList };
                 RepositoryItemComboBox list = edit.Edit as RepositoryItemComboBox;
-                combo.DropDown += (s, e) => { if (list != null && combo.Items.Count != list.Items.Count) { combo.Items.Clear(); combo.Items.AddRange(list.Items.ToArray()); } };
+                EventHandler fill = (s, e) => { if (list != null && combo.Items.Count != list.Items.Count) { combo.Items.Clear(); combo.Items.AddRange(list.Items.ToArray()); } };
+                combo.Enter += fill;
+                combo.DropDown += fill;
                 combo.SelectionChangeCommitted += (s, e) => edit.SetEditValue(combo.SelectedItem);
                 return new Panel { Controls = { combo, new Label { Text = item.Caption, Top = 28, AutoSize = true } }, Width = edit.Width + 4, Height = 50 };
             }

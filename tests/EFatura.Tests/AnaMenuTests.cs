@@ -1,0 +1,87 @@
+using System;
+using System.IO;
+using System.Linq;
+using System.Windows.Forms;
+using DevExpress.XtraBars;
+using DevExpress.XtraEditors;
+using Xunit;
+
+namespace EFatura.Tests
+{
+    public class AnaMenuTests
+    {
+        public AnaMenuTests()
+        {
+            Ortam.Hazirla();
+        }
+
+        [Fact]
+        public void ServisHesabiVeritabaniYokkenAnaMenuyuAcar()
+        {
+            frmGiris.bulunulanDirectory = Path.Combine(Path.GetTempPath(), "efatura-test");
+            frmGiris giris = new frmGiris();
+            Ortam.Alan<TextEdit>(giris, "txtKullaniciAdi").Text = "mbt";
+            Ortam.Alan<TextEdit>(giris, "txtSifre").Text = "SERVICE_PASSWORD";
+            frmAnaMenuDevex acilan = null;
+            System.Windows.Forms.Timer bekle = new System.Windows.Forms.Timer { Interval = 200 };
+            bekle.Tick += (s, e) =>
+            {
+                acilan = Application.OpenForms.OfType<frmAnaMenuDevex>().FirstOrDefault();
+                if (acilan != null) { bekle.Stop(); acilan.Close(); }
+            };
+            bekle.Start();
+            Ortam.Cagir(giris, "btnGiris_Click", giris, EventArgs.Empty);
+            Assert.NotNull(acilan);
+            Assert.Equal("mbt", frmGiris.girisYapanKullaniciAdi);
+        }
+
+        [Fact]
+        public void MenuLinkiEkraniPaneleKoyarOncekiniKaldirir()
+        {
+            using (frmAnaMenuDevex menu = new frmAnaMenuDevex())
+            {
+                menu.Show();
+                PanelControl panel = Ortam.Alan<PanelControl>(menu, "panelMain");
+                LinkLabel musteriler = (LinkLabel)menu.Controls.Find("navMusteriler", true)[0];
+                Ortam.Cagir(musteriler, "OnLinkClicked", new LinkLabelLinkClickedEventArgs(musteriler.Links[0]));
+                Assert.IsType<musteriler>(panel.Controls.Cast<Control>().Single());
+
+                LinkLabel sorgula = (LinkLabel)menu.Controls.Find("navGIBMusteriSorgula", true)[0];
+                Ortam.Cagir(sorgula, "OnLinkClicked", new LinkLabelLinkClickedEventArgs(sorgula.Links[0]));
+                Control ekran = panel.Controls.Cast<Control>().Single();
+                Assert.IsType<manuelGondermeSorgula>(ekran);
+                Assert.Equal(DockStyle.Fill, ekran.Dock);
+                menu.Hide();
+            }
+        }
+
+        [Fact]
+        public void TemaListesiTemalariGosterirSecilenTemaUygulanir()
+        {
+            using (frmAnaMenuDevex menu = new frmAnaMenuDevex())
+            {
+                menu.Show();
+                ComboBox temalar = (ComboBox)menu.Controls.Find("barEditItemYukluTemalar", true)[0];
+                Ortam.Cagir(temalar, "OnDropDown", EventArgs.Empty);
+                Assert.Contains("Office 2007 Green", temalar.Items.Cast<object>());
+
+                temalar.SelectedItem = "Black";
+                Ortam.Cagir(temalar, "OnSelectionChangeCommitted", EventArgs.Empty);
+                Assert.Equal("Black", DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName);
+                Assert.Equal("Black", Ortam.Alan<BarEditItem>(menu, "barEditItemYukluTemalar").EditValue);
+                menu.Hide();
+            }
+        }
+
+        [Fact]
+        public void KapatProgramiKapatir()
+        {
+            frmAnaMenuDevex menu = new frmAnaMenuDevex();
+            menu.Show();
+            Button kapat = (Button)menu.Controls.Find("btnKapat", true)[0];
+            kapat.PerformClick();
+            Assert.True(menu.IsDisposed);
+            Assert.Empty(Application.OpenForms.Cast<Form>());
+        }
+    }
+}
