@@ -118,6 +118,8 @@ sealed class Engine
 
     void Setup(SqliteConnection c, string db)
     {
+        SQLitePCL.raw.sqlite3_db_config(c.Handle, 1013, 0, out int _);   // "x" is a name, never a string (SQLITE_DBCONFIG_DQS_DML)
+        SQLitePCL.raw.sqlite3_db_config(c.Handle, 1014, 0, out int _);   // SQLITE_DBCONFIG_DQS_DDL
         c.CreateCollation("TR_CI", (x, y) => string.CompareOrdinal(Fold(x), Fold(y)));
         c.CreateFunction("like", (string p, string v) => p == null || v == null ? (bool?)null : Like(p, v, null));
         c.CreateFunction("like", (string p, string v, string e) => p == null || v == null ? (bool?)null : Like(p, v, e));
@@ -248,6 +250,7 @@ sealed class Engine
                     Run(c, "DELETE FROM __routines WHERE NAME = @n COLLATE TR_CI", ("@n", fn));
                     return null;
             }
+            Reject(s);
             var t = Translator.Rewrite(s.Where(x => !(x.Is("CLUSTERED") || x.Is("NONCLUSTERED"))).ToList(), n => FindRoutine(c, n));
             var o = Query(c, Translator.Emit(t), t, pars, first);
             if (first == "INSERT" && o.Count > 0)
@@ -269,14 +272,28 @@ sealed class Engine
         catch (InvalidOperationException e) when (e.Message.StartsWith('#')) { throw Map(e.Message); }
     }
 
+    /// <summary>SQLite words that T-SQL does not have are refused as SQL Server refuses them.</summary>
+    static void Reject(List<Tok> toks)
+    {
+        foreach (var t in toks)
+        {
+            if (t.Kind == K.Group) Reject(t.Items);
+            else if (t.Is("LIMIT") || t.Is("GLOB") || t.Is("REGEXP") || (t.Kind == K.Op && t.Text == "||"))
+                throw new SqlError(102, "Incorrect syntax near '" + t.Text + "'.");
+            else if (t.Is("IFNULL") || t.Is("TSQL_ADD") || t.Is("SUBSTR") || t.Is("INSTR"))
+                throw new SqlError(195, "'" + t.Text + "' is not a recognized built-in function name.");
+        }
+    }
+
     static SqlError Map(string msg)
     {
         Match m;
         if ((m = Regex.Match(msg, @"#(\d+)#(.*?)(?:'\.)?$", RegexOptions.Singleline)).Success) return new SqlError(int.Parse(m.Groups[1].Value), m.Groups[2].Value);
         if ((m = Regex.Match(msg, @"no such table: (?:main\.)?([^\s']+)")).Success) return new SqlError(208, "Invalid object name '" + m.Groups[1].Value + "'.");
-        if ((m = Regex.Match(msg, @"no such column: ([^\s']+)")).Success) return new SqlError(207, "Invalid column name '" + m.Groups[1].Value.Split('.').Last() + "'.");
+        if ((m = Regex.Match(msg, @"no such column: ([^\s']+)")).Success) return new SqlError(207, "Invalid column name '" + m.Groups[1].Value.Split('.').Last().Trim('"') + "'.");
         if ((m = Regex.Match(msg, @"table ""?(\S+?)""? already exists")).Success) return new SqlError(2714, "There is already an object named '" + m.Groups[1].Value + "' in the database.");
         if ((m = Regex.Match(msg, @"duplicate column name: ([^\s']+)")).Success) return new SqlError(2705, "Column names in each table must be unique. Column name '" + m.Groups[1].Value + "' is specified more than once.");
+        if (msg.Contains("CHECK constraint failed") && msg.Contains("typeof")) return new SqlError(245, "Conversion failed when converting a character string to a number column.");
         if (msg.Contains("CHECK constraint failed")) return new SqlError(8152, "String or binary data would be truncated.");
         if ((m = Regex.Match(msg, @"UNIQUE constraint failed: ([^\s']+)")).Success) return new SqlError(2627, "Violation of PRIMARY KEY constraint. Cannot insert duplicate key (" + m.Groups[1].Value + ").");
         if ((m = Regex.Match(msg, @"NOT NULL constraint failed: (\w+)\.(\w+)")).Success) return new SqlError(515, "Cannot insert the value NULL into column '" + m.Groups[2].Value + "', table '" + m.Groups[1].Value + "'; column does not allow nulls. INSERT fails.");

@@ -357,6 +357,8 @@ static class Translator
         if (notNull && !c.Identity) sb.Append(" NOT NULL");
         if (dflt != null) sb.Append(" DEFAULT (").Append(dflt).Append(')');
         if (text) sb.Append(" COLLATE TR_CI");
+        if (!text && (type.Contains("INT") || type is "BIT" or "DECIMAL" or "NUMERIC" or "FLOAT" or "REAL" or "MONEY" or "SMALLMONEY"))
+            sb.Append(" CHECK (typeof(").Append(Quote(c.Name)).Append(") IN ('integer', 'real', 'null'))");
         if (text && size != null && int.TryParse(size, out int len))
             sb.Append(" CHECK (length(").Append(Quote(c.Name)).Append(") <= ").Append(len).Append(')');
         c.Sql = sb.ToString();
