@@ -16,8 +16,8 @@ sealed class Outcome
     public string NewDatabase;          // set by USE
 }
 
-/// <summary>What a connection keeps between batches: its database and the last IDENTITY value it inserted.</summary>
-sealed class SessionState { public string Db = "master"; public long? Identity; }
+/// <summary>What a connection keeps between batches: its database.</summary>
+sealed class SessionState { public string Db = "master"; }
 
 sealed class Engine
 {
@@ -125,14 +125,6 @@ sealed class Engine
         c.CreateFunction("like", (string p, string v, string e) => p == null || v == null ? (bool?)null : Like(p, v, e));
         c.CreateFunction("tsql_add", (object x, object y) => Add(x, y));
         c.CreateFunction("getdate", () => DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture), false);
-        c.CreateFunction("len", (string s) => s == null ? (long?)null : s.TrimEnd(' ').Length);
-        c.CreateFunction("charindex", (string a, string b) => a == null || b == null ? (long?)null : Fold(b).IndexOf(Fold(a), StringComparison.Ordinal) + 1);
-        c.CreateFunction("tsql_left", (string a, long n) => a?.Substring(0, (int)Math.Min(Math.Max(n, 0), a.Length)));
-        c.CreateFunction("tsql_right", (string a, long n) => a?.Substring(a.Length - (int)Math.Min(Math.Max(n, 0), a.Length)));
-        c.CreateFunction("tsql_objname", (string a) => a?.Split('.').Last().Trim('[', ']', '"'));
-        c.CreateFunction("year", (string d) => DateTime.TryParse(d, CultureInfo.InvariantCulture, DateTimeStyles.None, out var v) ? v.Year : (long?)null);
-        c.CreateFunction("month", (string d) => DateTime.TryParse(d, CultureInfo.InvariantCulture, DateTimeStyles.None, out var v) ? v.Month : (long?)null);
-        c.CreateFunction("day", (string d) => DateTime.TryParse(d, CultureInfo.InvariantCulture, DateTimeStyles.None, out var v) ? v.Day : (long?)null);
         string d = db.Replace("'", "''");
         const string hide = " substr({0}name,1,7) <> 'sqlite_' AND substr({0}name,1,2) <> '__'";
         Run(c, "CREATE TABLE IF NOT EXISTS __constraints (TABLE_NAME TEXT, CONSTRAINT_NAME TEXT, CONSTRAINT_TYPE TEXT, COLUMN_NAME TEXT, ORDINAL INTEGER)");
@@ -193,28 +185,9 @@ sealed class Engine
         }
     }
 
-    /// <summary>@@IDENTITY and SCOPE_IDENTITY() become the last IDENTITY value this connection inserted.</summary>
-    static List<Tok> Identity(List<Tok> toks, long? value)
-    {
-        var res = new List<Tok>();
-        for (int k = 0; k < toks.Count; k++)
-        {
-            var t = toks[k];
-            bool scope = t.Is("SCOPE_IDENTITY") && k + 1 < toks.Count && toks[k + 1].Kind == K.Group && toks[k + 1].Items.Count == 0;
-            if (scope || (t.Kind == K.Param && t.Text.Equals("@@IDENTITY", StringComparison.OrdinalIgnoreCase)))
-            {
-                res.Add(new Tok(K.Num, value?.ToString(CultureInfo.InvariantCulture) ?? "NULL"));
-                if (scope) k++;
-            }
-            else res.Add(t.Kind == K.Group ? Tok.Group(Identity(t.Items, value)) : t);
-        }
-        return res;
-    }
-
     Outcome Statement(List<Tok> s, Dictionary<string, object> pars, SessionState st)
     {
         string first = s[0].Up, second = s.Count > 1 ? s[1].Up : null;
-        s = Identity(s, st.Identity);
         switch (first)
         {
             case "USE":
@@ -234,14 +207,6 @@ sealed class Engine
         {
             switch (first)
             {
-                case "IF":
-                    int j = s.FindIndex(1, x => x.Kind == K.Ident && Translator.Starters.Contains(x.Text));
-                    if (j < 0) throw new SqlError(102, "Incorrect syntax near '" + Translator.Emit(s.Skip(s.Count - 1)) + "'.");
-                    var cond = Translator.Rewrite(s.GetRange(1, j - 1), n => FindRoutine(c, n));
-                    cond.Insert(0, new Tok(K.Ident, "SELECT CASE WHEN"));
-                    cond.Add(new Tok(K.Ident, "THEN 1 ELSE 0 END"));
-                    var test = Query(c, Translator.Emit(cond), cond, pars, "SELECT");
-                    return (long)test.Rows[0][0] == 1 ? Statement(s.GetRange(j, s.Count - j), pars, st) : null;
                 case "CREATE" when second == "TABLE": CreateTable(c, s); return null;
                 case "CREATE" when second == "FUNCTION": CreateFunction(c, s); return null;
                 case "ALTER" when second == "TABLE": AlterTable(c, s); return null;
@@ -253,14 +218,6 @@ sealed class Engine
             Reject(s);
             var t = Translator.Rewrite(s.Where(x => !(x.Is("CLUSTERED") || x.Is("NONCLUSTERED"))).ToList(), n => FindRoutine(c, n));
             var o = Query(c, Translator.Emit(t), t, pars, first);
-            if (first == "INSERT" && o.Count > 0)
-            {
-                int k = s[1].Is("INTO") ? 2 : 1;
-                string table = Translator.TableName(s, ref k);
-                var trig = Scalar(c, "SELECT name FROM sqlite_master WHERE type = 'trigger' AND tbl_name = @t COLLATE TR_CI AND substr(name, 1, 11) = '__identity_'", ("@t", table)) as string;
-                if (trig != null)
-                    st.Identity = Scalar(c, "SELECT " + Translator.Quote(trig.Substring(12 + table.Length)) + " FROM " + Translator.Quote(table) + " WHERE rowid = last_insert_rowid()") as long?;
-            }
             if (first == "DROP" && second == "TABLE")
             {
                 int k = 2; if (s[k].Is("IF")) k += 2;
@@ -445,20 +402,6 @@ sealed class Engine
         string table = RealName(c, Translator.TableName(s, ref i));
         if (i >= s.Count) throw new SqlError(102, "Incorrect syntax near '" + table + "'.");
         var rest = s.Skip(i + 1).ToList();
-        if (s[i].Is("ADD") && rest.Count > 0 && (rest[0].Is("CONSTRAINT") || rest[0].Is("PRIMARY") || rest[0].Is("UNIQUE")))
-        {
-            string cname = rest[0].Is("CONSTRAINT") ? rest[1].Text : null;
-            var body = rest[0].Is("CONSTRAINT") ? rest.Skip(2).ToList() : rest;
-            if (!(body[0].Is("PRIMARY") || body[0].Is("UNIQUE"))) throw new SqlError(50000, "The stand-in adds only PRIMARY KEY and UNIQUE constraints.");
-            string type = body[0].Is("PRIMARY") ? "PRIMARY KEY" : "UNIQUE";
-            cname ??= (type == "UNIQUE" ? "UQ__" : "PK__") + table;
-            var cols = Translator.KeyColumns(body.First(t => t.Kind == K.Group));
-            if (type == "PRIMARY KEY" && Scalar(c, "SELECT COUNT(*) FROM __constraints WHERE TABLE_NAME = @t COLLATE TR_CI AND CONSTRAINT_TYPE = 'PRIMARY KEY'", ("@t", table)) is long n && n > 0)
-                throw new SqlError(1779, "Table '" + table + "' already has a primary key defined on it.");
-            Rebuild(c, table, defs => { defs.Add(Translator.Tokenize("CONSTRAINT " + Translator.Quote(cname) + " " + type + " (" + string.Join(", ", cols.Select(Translator.Quote)) + ")")); },
-                () => { for (int k = 0; k < cols.Count; k++) Run(c, "INSERT INTO __constraints VALUES (@t, @n, @y, @c, @o)", ("@t", table), ("@n", cname), ("@y", type), ("@c", cols[k]), ("@o", k + 1)); });
-            return;
-        }
         if (s[i].Is("ADD"))
         {
             if (rest.Count > 0 && rest[0].Is("COLUMN")) throw new SqlError(102, "Incorrect syntax near 'COLUMN'.");
@@ -485,28 +428,10 @@ sealed class Engine
                 () => Run(c, "DELETE FROM __constraints WHERE TABLE_NAME = @t COLLATE TR_CI AND CONSTRAINT_NAME = @n", ("@t", table), ("@n", n)));
             return;
         }
-        if (s[i].Is("DROP") && rest.Count >= 2 && rest[0].Is("COLUMN"))
-        {
-            Run(c, "ALTER TABLE " + Translator.Quote(table) + " DROP COLUMN " + Translator.Quote(rest[1].Text));
-            return;
-        }
-        if (s[i].Is("ALTER") && rest.Count >= 2 && rest[0].Is("COLUMN"))
-        {
-            var col = Translator.Column(rest.Skip(1).ToList(), n => FindRoutine(c, n));
-            bool found = false;
-            Rebuild(c, table, defs =>
-            {
-                for (int k = 0; k < defs.Count; k++)
-                    if (defs[k][0].Kind == K.QIdent && string.Equals(Engine.Fold(defs[k][0].Text), Engine.Fold(col.Name), StringComparison.Ordinal))
-                    { defs[k] = Translator.Tokenize(col.Sql); found = true; }
-                if (!found) throw new SqlError(4924, "ALTER TABLE ALTER COLUMN failed because column '" + col.Name + "' does not exist in table '" + table + "'.");
-            }, () => { });
-            return;
-        }
-        throw new SqlError(102, "Incorrect syntax near '" + Translator.Emit(s.Skip(i).Take(1)) + "'.");
+        throw new SqlError(50000, "The stand-in takes ALTER TABLE ... ADD column and ALTER TABLE ... DROP CONSTRAINT only.");
     }
 
-    /// <summary>SQLite changes no constraint in place: the table is copied into a new one with the changed definitions.</summary>
+    /// <summary>SQLite drops no constraint in place: the table is copied into a new one without it.</summary>
     void Rebuild(SqliteConnection c, string table, Action<List<List<Tok>>> change, Action meta)
     {
         string sql = (string)Scalar(c, "SELECT sql FROM sqlite_master WHERE type = 'table' AND name = @t", ("@t", table));

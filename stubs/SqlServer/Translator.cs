@@ -138,7 +138,7 @@ static class Translator
     public static string Quote(string name) => "\"" + name.Replace("\"", "\"\"") + "\"";
 
     // ---------- statements ----------
-    public static readonly HashSet<string> Starters = new(StringComparer.OrdinalIgnoreCase)
+    static readonly HashSet<string> Starters = new(StringComparer.OrdinalIgnoreCase)
     { "SELECT", "INSERT", "UPDATE", "DELETE", "CREATE", "ALTER", "DROP", "USE", "SET", "DECLARE" };
 
     public static List<List<Tok>> Split(List<Tok> toks)
@@ -159,7 +159,6 @@ static class Translator
     {
         string first = cur[0].Up;
         if (first == "USE") return cur.Count >= 2;
-        if (first == "IF" && !cur.Skip(1).Any(x => x.Kind == K.Ident && Starters.Contains(x.Text))) return false;
         if (t.Kind != K.Ident || !Starters.Contains(t.Text)) return false;
         string prev = cur[^1].Up;
         switch (t.Up)
@@ -213,13 +212,6 @@ static class Translator
                 i += 2; continue;
             }
             if (t.Is("ISNULL") && Next(1)?.Kind == K.Group) { outp.Add(new Tok(K.Ident, "IFNULL")); continue; }
-            if ((t.Is("LEFT") || t.Is("RIGHT")) && Next(1)?.Kind == K.Group) { outp.Add(new Tok(K.Ident, "tsql_" + t.Text.ToLowerInvariant())); continue; }
-            if (t.Is("OBJECT_ID") && Next(1)?.Kind == K.Group)
-            {
-                var arg = Rewrite(CommaSplit(Next(1).Items)[0], routines);
-                outp.Add(Tok.Group(Tokenize("SELECT id FROM sysobjects WHERE name = tsql_objname(" + Emit(arg) + ") LIMIT 1")));
-                i++; continue;
-            }
             if (t.Is("TOP") && outp.Count > 0 && (outp[^1].Is("SELECT") || outp[^1].Is("DISTINCT") || outp[^1].Is("ALL")))
             {
                 var nt = Next(1);
