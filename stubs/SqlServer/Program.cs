@@ -3,6 +3,9 @@
 // name in a data folder. It speaks what Mono's SqlClient needs: pre-login without encryption, login (the
 // database of the connection string picks the file; user and password are taken as given), batches, RPC,
 // attention; results as column metadata and rows (text as NVARCHAR), row counts in DONE, errors as ERROR tokens.
+// Seen on the wire from Mono 6.8: pre-login with encryption off, Login7 TDS 7.4 asking packet size 8000, batches
+// for commands without parameters, else RPC proc id 10 (sp_executesql) with the statement as NVARCHAR (NTEXT past
+// 4000 characters) and AddWithValue's values as INTN, NUMERICN, FLTN, BITN, DATETIMN and NVARCHAR (DBNull too).
 // Usage: SqlServer PORT DATAFOLDER [--seed FILE]   (the seed runs only when the folder holds no database yet)
 using System.Globalization;
 using System.Net;
