@@ -13,7 +13,19 @@ namespace EFatura
         {
             Application.EnableVisualStyles();
             Application.SetCompatibleTextRenderingDefault(false);
-            Application.Run(new frmGiris());
+            ApplicationContext baslangic = new ApplicationContext(new frmGiris());
+            // Mono's Application.Exit, called from the main menu (a dialog), closes every form but
+            // leaves this loop waiting for a quit sent to the closed login form: it ends here once
+            // no form is left.
+            Application.Idle += delegate
+            {
+                if (Application.OpenForms.Count == 0)
+                {
+                    baslangic.MainForm = null;
+                    Application.ExitThread();
+                }
+            };
+            Application.Run(baslangic);
         }
     }
 }
