@@ -133,15 +133,14 @@ namespace EdmServis
                 new XElement(T + "TYPE", m[3]), new XElement(T + "REGISTER_TIME", m[4]))));
         }
 
-        // Stores each UBL document (Invoice or DespatchAdvice) sent from the user's company to a registered mailbox.
+        // Stores each UBL document (Invoice or DespatchAdvice) sent from the user's company to a registered mailbox
+        // (an e-Arşiv invoice, ProfileID EARSIVFATURA, to anyone).
         XElement SendInvoice(XElement istek)
         {
             string[] k = Kullanici(istek);
             string gonderenVkn = Deger(istek, "SENDER", "IDENTIFIER"), gonderenPk = Deger(istek, "SENDER", "ALIAS");
             string aliciVkn = Deger(istek, "RECEIVER", "IDENTIFIER"), aliciPk = Deger(istek, "RECEIVER", "ALIAS");
             if (gonderenVkn != k[2]) throw new PortalHatasi(2020, "Gönderici VKN kullanıcının firmasına ait değil: " + gonderenVkn);
-            if (!Satirlar("mukellefler.txt").Any(m => m.Length >= 2 && m[0] == aliciVkn && m[1] == aliciPk))
-                throw new PortalHatasi(2030, "Alıcı posta kutusu kayıtlı değil: " + aliciVkn + " " + aliciPk);
             XElement cevap = new XElement(T + "SendInvoiceResponse");
             foreach (XElement belge in istek.Elements().Where(e => e.Name.LocalName == "INVOICE"))
             {
@@ -152,6 +151,9 @@ namespace EdmServis
                 if (tur == "") throw new PortalHatasi(2040, "Belge UBL faturası veya irsaliyesi değil: " + ubl.Name.LocalName);
                 if (uuid == "") throw new PortalHatasi(2041, "Belgede UUID (ETTN) yok");
                 if (Satirlar("belgeler.txt").Any(b => b[0] == uuid)) throw new PortalHatasi(2050, "Bu ETTN ile gönderilmiş bir belge var: " + uuid);
+                // An e-Arşiv invoice goes to a receiver with no mailbox; the others need a registered one.
+                if (Deger(ubl, "ProfileID") != "EARSIVFATURA" && !Satirlar("mukellefler.txt").Any(m => m.Length >= 2 && m[0] == aliciVkn && m[1] == aliciPk))
+                    throw new PortalHatasi(2030, "Alıcı posta kutusu kayıtlı değil: " + aliciVkn + " " + aliciPk);
                 string altDurum = Deger(ubl, "ProfileID") == "TICARIFATURA" ? "WAIT_APPLICATION_RESPONSE" : "SUCCEED";
                 File.WriteAllBytes(Path.Combine(klasor, "belgeler", uuid + ".xml"), icerik);
                 File.AppendAllText(Path.Combine(klasor, "belgeler.txt"), string.Join(";", uuid, Deger(ubl, "ID"), tur,
