@@ -75,63 +75,63 @@ namespace EFatura
             // 
             this.txtKullaniciAdi.Location = new System.Drawing.Point(85, 30);
             this.txtKullaniciAdi.Name = "txtKullaniciAdi";
-            this.txtKullaniciAdi.Size = new System.Drawing.Size(140, 20);
+            this.txtKullaniciAdi.Size = new System.Drawing.Size(120, 20);
             this.txtKullaniciAdi.TabIndex = 1;
             // 
             // labelControl2
             // 
-            this.labelControl2.Location = new System.Drawing.Point(235, 33);
+            this.labelControl2.Location = new System.Drawing.Point(215, 33);
             this.labelControl2.Name = "labelControl2";
             this.labelControl2.Text = "Şifre:";
             // 
             // txtSifre
             // 
-            this.txtSifre.Location = new System.Drawing.Point(270, 30);
+            this.txtSifre.Location = new System.Drawing.Point(250, 30);
             this.txtSifre.Name = "txtSifre";
             this.txtSifre.Properties.PasswordChar = '*';
-            this.txtSifre.Size = new System.Drawing.Size(120, 20);
+            this.txtSifre.Size = new System.Drawing.Size(100, 20);
             this.txtSifre.TabIndex = 2;
             // 
             // labelControl3
             // 
-            this.labelControl3.Location = new System.Drawing.Point(400, 33);
+            this.labelControl3.Location = new System.Drawing.Point(360, 33);
             this.labelControl3.Name = "labelControl3";
             this.labelControl3.Text = "Yetki:";
             // 
             // cmbYetki
             // 
-            this.cmbYetki.Location = new System.Drawing.Point(440, 30);
+            this.cmbYetki.Location = new System.Drawing.Point(395, 30);
             this.cmbYetki.Name = "cmbYetki";
             this.cmbYetki.Properties.Items.AddRange(new object[] {
             "ADMIN",
             "KULLANICI"});
-            this.cmbYetki.Size = new System.Drawing.Size(100, 20);
+            this.cmbYetki.Size = new System.Drawing.Size(90, 20);
             this.cmbYetki.TabIndex = 3;
             this.cmbYetki.Text = "KULLANICI";
             // 
             // btnEkle
             // 
-            this.btnEkle.Location = new System.Drawing.Point(560, 27);
+            this.btnEkle.Location = new System.Drawing.Point(495, 27);
             this.btnEkle.Name = "btnEkle";
-            this.btnEkle.Size = new System.Drawing.Size(75, 26);
+            this.btnEkle.Size = new System.Drawing.Size(65, 26);
             this.btnEkle.TabIndex = 4;
             this.btnEkle.Text = "Ekle";
             this.btnEkle.Click += new System.EventHandler(this.btnEkle_Click);
             // 
             // btnDegistir
             // 
-            this.btnDegistir.Location = new System.Drawing.Point(641, 27);
+            this.btnDegistir.Location = new System.Drawing.Point(565, 27);
             this.btnDegistir.Name = "btnDegistir";
-            this.btnDegistir.Size = new System.Drawing.Size(75, 26);
+            this.btnDegistir.Size = new System.Drawing.Size(65, 26);
             this.btnDegistir.TabIndex = 5;
             this.btnDegistir.Text = "Değiştir";
             this.btnDegistir.Click += new System.EventHandler(this.btnDegistir_Click);
             // 
             // btnSil
             // 
-            this.btnSil.Location = new System.Drawing.Point(722, 27);
+            this.btnSil.Location = new System.Drawing.Point(635, 27);
             this.btnSil.Name = "btnSil";
-            this.btnSil.Size = new System.Drawing.Size(75, 26);
+            this.btnSil.Size = new System.Drawing.Size(65, 26);
             this.btnSil.TabIndex = 6;
             this.btnSil.Text = "Sil";
             this.btnSil.Click += new System.EventHandler(this.btnSil_Click);
