@@ -140,13 +140,22 @@ namespace DevExpress.XtraEditors
         public ComboBoxEdit() { Properties = new RepositoryItemComboBox(); }
         public RepositoryItemComboBox Properties { get; private set; }
 
+        // The list takes Properties.Items when the code sets Text and when it opens.
+        public override string Text { get { return base.Text; } set { Esitle(); base.Text = value; } }
+
         protected override void OnDropDown(EventArgs e)
         {
-            string text = Text;
+            Esitle();
+            base.OnDropDown(e);
+        }
+
+        void Esitle()
+        {
+            if (Properties == null || Items.Cast<object>().SequenceEqual(Properties.Items)) return;
+            string text = base.Text;
             Items.Clear();
             Items.AddRange(Properties.Items.ToArray());
-            Text = text;
-            base.OnDropDown(e);
+            base.Text = text;
         }
     }
 
