@@ -265,9 +265,9 @@ namespace DevExpress.XtraBars.Ribbon
     using DevExpress.XtraBars;
     using DevExpress.XtraEditors.Repository;
 
-    public enum RibbonItemStyles { Default, Large }
+    public enum RibbonItemStyles { Large }
 
-    public enum RibbonQuickAccessToolbarLocation { Default, Above }
+    public enum RibbonQuickAccessToolbarLocation { Above }
 
     public class RibbonForm : DevExpress.XtraEditors.XtraForm
     {
@@ -439,8 +439,7 @@ namespace DevExpress.XtraNavBar.ViewInfo
 {
     public class StandardSkinNavigationPaneViewInfoRegistrator
     {
-        public StandardSkinNavigationPaneViewInfoRegistrator(string skinName) { SkinName = skinName; }
-        public string SkinName { get; private set; }
+        public StandardSkinNavigationPaneViewInfoRegistrator(string skinName) { }
     }
 }
 
