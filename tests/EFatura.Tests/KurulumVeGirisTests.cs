@@ -353,6 +353,7 @@ namespace EFatura.Tests
             {
                 WebRequest.DefaultWebProxy = eski;
                 File.Delete(hedef);
+                File.Delete(hedef + ".yeni");
                 dinleyici.Stop();
             }
         }
