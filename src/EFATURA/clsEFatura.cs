@@ -2,6 +2,7 @@ using System;
 using System.Data;
 using System.IO;
 using System.ServiceModel;
+using System.Threading;
 using System.Windows.Forms;
 using EFatura.EDMEfatura;
 
@@ -31,7 +32,7 @@ namespace EFatura
                 portalFabrika = new ChannelFactory<EFaturaEDMPort>(binding, new EndpointAddress(adres));
                 portal = portalFabrika.CreateChannel();
                 LoginRequest istek = new LoginRequest { USER_NAME = kullaniciAdi, PASSWORD = sifre };
-                oturumNo = portal.Login(new EDM_LoginRequestMessage { LoginRequest = istek }).LoginResponse.SESSION_ID;
+                oturumNo = portalCagir(() => portal.Login(new EDM_LoginRequestMessage { LoginRequest = istek })).LoginResponse.SESSION_ID;
                 return true;
             }
             catch (Exception ex)
@@ -47,7 +48,7 @@ namespace EFatura
             if (portal == null) return;
             try
             {
-                portal.Logout(new EDM_LogoutRequestMessage { LogoutRequest = new LogoutRequest { SESSION_ID = oturumNo } });
+                portalCagir(() => portal.Logout(new EDM_LogoutRequestMessage { LogoutRequest = new LogoutRequest { SESSION_ID = oturumNo } }));
             }
             catch
             {
@@ -109,7 +110,7 @@ namespace EFatura
                     RECEIVER = new PARTY { IDENTIFIER = aliciVkn, ALIAS = aliciPostaKutusu },
                     INVOICE = new INVOICE[] { new INVOICE { CONTENT = File.ReadAllBytes(dosyaYolu) } }
                 };
-                INVOICE gonderilen = portal.SendInvoice(new EDM_SendInvoiceRequestMessage { SendInvoiceRequest = istek }).SendInvoiceResponse.INVOICE[0];
+                INVOICE gonderilen = portalCagir(() => portal.SendInvoice(new EDM_SendInvoiceRequestMessage { SendInvoiceRequest = istek })).SendInvoiceResponse.INVOICE[0];
                 MessageBox.Show(belgeAdi + " gönderildi.\nBelge No: " + gonderilen.ID + "\nETTN: " + gonderilen.UUID + "\nDurum: " + gonderilen.STATUS);
                 return true;
             }
@@ -126,12 +127,31 @@ namespace EFatura
             try
             {
                 CheckUserRequest istek = new CheckUserRequest { SESSION_ID = oturumNo, USER = aranan };
-                return portal.CheckUser(new EDM_CheckUserRequestMessage { CheckUserRequest = istek }).CheckUserResponse.USER ?? new USER[0];
+                return portalCagir(() => portal.CheckUser(new EDM_CheckUserRequestMessage { CheckUserRequest = istek })).CheckUserResponse.USER ?? new USER[0];
             }
             catch
             {
                 // A failed query counts as no match; the callers have no error path.
                 return new USER[0];
+            }
+        }
+
+        /// <summary>
+        /// Makes one portal call with no synchronization context. Under Mono the HTTP client may
+        /// post its completion to the WinForms context of this thread, which is blocked waiting
+        /// for it, and the call then hangs until its timeout.
+        /// </summary>
+        private static T portalCagir<T>(Func<T> cagri)
+        {
+            SynchronizationContext baglam = SynchronizationContext.Current;
+            SynchronizationContext.SetSynchronizationContext(null);
+            try
+            {
+                return cagri();
+            }
+            finally
+            {
+                SynchronizationContext.SetSynchronizationContext(baglam);
             }
         }
 

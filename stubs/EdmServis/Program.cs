@@ -79,10 +79,9 @@ namespace EdmServis
             int durum = 200;
             try
             {
-                XElement istek = XDocument.Load(baglam.Request.InputStream).Root.Element(S + "Body").Elements().First();
                 Func<XElement, XElement> islev;
                 if (!islemler.TryGetValue(islem, out islev)) throw new PortalHatasi(1000, "Desteklenmeyen işlem: " + islem);
-                cevap = islev(istek);
+                cevap = islev(XDocument.Load(baglam.Request.InputStream).Root.Element(S + "Body").Elements().First());
             }
             catch (Exception ex)
             {
