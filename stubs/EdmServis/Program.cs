@@ -118,15 +118,15 @@ namespace EdmServis
             return new XElement(T + "LogoutResponse");
         }
 
-        // Looks up taxpayers by exact VKN/TCKN, or else by a part of the title (case-insensitive, Turkish rules).
+        // Looks up taxpayers by exact VKN/TCKN, or else by a part of the title (either case, Turkish letters).
         XElement CheckUser(XElement istek)
         {
             Kullanici(istek);
             string vkn = Deger(istek, "USER", "IDENTIFIER").Trim();
-            string unvan = Deger(istek, "USER", "TITLE").Trim();
-            CompareInfo tr = new CultureInfo("tr-TR").CompareInfo;
+            CultureInfo tr = new CultureInfo("tr-TR");
+            string unvan = Deger(istek, "USER", "TITLE").Trim().ToUpper(tr);
             IEnumerable<string[]> bulunan = Satirlar("mukellefler.txt").Where(m => m.Length >= 5
-                && (vkn != "" ? m[0] == vkn : unvan != "" && tr.IndexOf(m[2], unvan, CompareOptions.IgnoreCase) >= 0));
+                && (vkn != "" ? m[0] == vkn : unvan != "" && m[2].ToUpper(tr).Contains(unvan)));
             return new XElement(T + "CheckUserResponse", bulunan.Select(m => new XElement(T + "USER",
                 new XElement(T + "IDENTIFIER", m[0]), new XElement(T + "ALIAS", m[1]), new XElement(T + "TITLE", m[2]),
                 new XElement(T + "TYPE", m[3]), new XElement(T + "REGISTER_TIME", m[4]))));
