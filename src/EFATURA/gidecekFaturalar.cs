@@ -25,16 +25,20 @@ namespace EFatura
 
         clsEFatura efatura = new clsEFatura();
 
+        // The kind the menu chose for this screen; a later menu choice changes the statics, not this.
+        readonly eIslemBelgeSenaryoTipi belgeTipi;
+
         #region Constructor
         public gidecekFaturalar()
         {
+            belgeTipi = eIslemTipimiz;
             InitializeComponent();
             groupControl1.Text = islemAdi;
             gridTUTAR.Caption = irsaliyemi ? "Miktar" : "Tutar";
         }
         #endregion
 
-        bool irsaliyemi { get { return eIslemTipimiz == eIslemBelgeSenaryoTipi.EIRSALIYE; } }
+        bool irsaliyemi { get { return belgeTipi == eIslemBelgeSenaryoTipi.EIRSALIYE; } }
 
         // The kind recorded in ZZZ_FISNO.EVRAKTIPI and ZZZ_E_FATURA_DETAYLARI.EVRAKTIPI.
         string evrakTipi { get { return irsaliyemi ? "IRSALIYE" : "FATURA"; } }
@@ -72,13 +76,13 @@ namespace EFatura
                 return;
             }
 
-            efatura.login(frmGiris.portalUser, frmGiris.portalSifre, eIslemTipimiz);
+            efatura.login(frmGiris.portalUser, frmGiris.portalSifre, belgeTipi);
             foreach (DataRow belge in secilenler)
             {
                 Application.DoEvents();
                 gonder(belge, seri);
             }
-            efatura.logout(eIslemTipimiz);
+            efatura.logout(belgeTipi);
             listele();
         }
         #endregion
@@ -102,7 +106,7 @@ namespace EFatura
                 sql = "SELECT 'false' AS islem,B.ID AS ID,B.FATURASERI AS EVRAKSERI,B.FATURASIRA AS EVRAKSIRA,B.TARIH AS TARIH,B.ACIKLAMA AS ACIKLAMA,B.MUSTERIKODU AS MUSTERIKODU,M.UNVAN AS UNVAN,M.VERGINUMARASI AS VERGINUMARASI," + postaKutusu + "," + senaryo
                     + ",(SELECT SUM(S.MIKTAR*S.BIRIMFIYAT*(100+dbo.fn_VergiYuzde(S.VERGINO))/100) FROM FATURA_SATIRLARI S WHERE S.FATURAID=B.ID) AS TUTAR"
                     + " FROM FATURALAR B INNER JOIN MUSTERI M ON M.MUSTERIKODU=B.MUSTERIKODU WHERE "
-                    + (eIslemTipimiz == eIslemBelgeSenaryoTipi.EFATURA ? "" : "NOT ") + kayitli;
+                    + (belgeTipi == eIslemBelgeSenaryoTipi.EFATURA ? "" : "NOT ") + kayitli;
             }
             sql = sql + " AND NOT EXISTS (SELECT * FROM ZZZ_E_FATURA_DETAYLARI D WHERE D.EVRAKTIPI=@evrakTipi AND D.EVRAKSERI=" + (irsaliyemi ? "B.IRSALIYESERI" : "B.FATURASERI")
                 + " AND D.EVRAKSIRA=" + (irsaliyemi ? "B.IRSALIYESIRA" : "B.FATURASIRA") + " AND D.SIRKETKODU=@sirketKodu) ORDER BY B.TARIH,B.ID";
@@ -138,7 +142,7 @@ namespace EFatura
         /// </summary>
         private void gonder(DataRow belge, string seri)
         {
-            long sira = clsTicariSistem.sonGibKaldigiSira(seri, eIslemTipimiz);
+            long sira = clsTicariSistem.sonGibKaldigiSira(seri, belgeTipi);
             DateTime tarih = Convert.ToDateTime(belge["TARIH"]);
             string belgeNo = seri + tarih.Year + sira.ToString("000000000");
             string ettn = Guid.NewGuid().ToString().ToUpper();
@@ -150,7 +154,7 @@ namespace EFatura
             string dosya = klasor + "\\" + belgeNo + ".xml";
             File.WriteAllText(dosya, xml);
 
-            if (efatura.sendInvoiceOrDespatch(frmGiris.bizimVergiNoTCKimlikNo, frmGiris.gondericiBirimPostaKutusu, musteri["VERGINUMARASI"].ToString().Replace(" ", ""), belge["POSTAKUTUSU"].ToString(), dosya, eIslemTipimiz, "", false))
+            if (efatura.sendInvoiceOrDespatch(frmGiris.bizimVergiNoTCKimlikNo, frmGiris.gondericiBirimPostaKutusu, musteri["VERGINUMARASI"].ToString().Replace(" ", ""), belge["POSTAKUTUSU"].ToString(), dosya, belgeTipi, "", false))
             {
                 sistemTanimlamalari.sqlCalistir(frmGiris.connStringTicariSistem, "INSERT INTO ZZZ_FISNO (FISNO,EVRAKSERI,EVRAKTIPI,SIRKETKODU) VALUES (@FISNO,@EVRAKSERI,@EVRAKTIPI,@SIRKETKODU)",
                     "@FISNO", sira, "@EVRAKSERI", seri, "@EVRAKTIPI", evrakTipi, "@SIRKETKODU", frmGiris.sirketKodu);
@@ -180,7 +184,7 @@ namespace EFatura
             clsEFaturaXML.EFaturaUst ust = new clsEFaturaXML.EFaturaUst
             {
                 UUID = ettn,
-                ProfileID = eIslemTipimiz == eIslemBelgeSenaryoTipi.EARSIV ? "EARSIVFATURA" : belge["EFATURATIPI"].ToString() == "TICARI" ? "TICARIFATURA" : "TEMELFATURA",
+                ProfileID = belgeTipi == eIslemBelgeSenaryoTipi.EARSIV ? "EARSIVFATURA" : belge["EFATURATIPI"].ToString() == "TICARI" ? "TICARIFATURA" : "TEMELFATURA",
                 ID = belgeNo,
                 FaturaTarihi = tarih.ToString("yyyy-MM-dd"),
                 FaturaSaati = DateTime.Now.ToString("HH:mm:ss"),
