@@ -185,6 +185,35 @@ namespace EFatura.Tests
         }
 
         [Fact]
+        public void PortalinReddettigiGirisVeGonderimKullaniciyaSoylenir()
+        {
+            manuelGondermeSorgula ekran = Ac<manuelGondermeSorgula>("navManuel");
+            frmGiris.portalSifre = "yanlis";
+            Ortam.Alan<TextEdit>(ekran, "txtVergiNumarasi").Text = "3334445556";
+            Ortam.Cagir(ekran, "btnVNSorgula_Click", null, EventArgs.Empty);
+            Assert.Null(Tablo(ekran, "gridControl1"));
+            Assert.StartsWith("Portala giriş yapılamadı: 2005", mesaj);
+
+            frmGiris.portalSifre = "portal123";
+            frmGiris.testIcinmi = true;
+            mesaj = "";
+            int belgeler = PortaldakiBelgeler().Length;
+            Ortam.Cagir(ekran, "btnVNSorgula_Click", null, EventArgs.Empty);
+            SatirSec(ekran, "gridControl1", 0);
+            Ortam.Alan<TextEdit>(ekran, "txtUBLTr").Text = Path.Combine(o.Portal, "mukellefler.txt");
+            try
+            {
+                Ortam.Cagir(ekran, "btnUBLTRGonder_Click", null, EventArgs.Empty);
+            }
+            finally
+            {
+                frmGiris.testIcinmi = false;
+            }
+            Assert.StartsWith("Fatura gönderilemedi: 1000", mesaj);
+            Assert.Equal(belgeler, PortaldakiBelgeler().Length);
+        }
+
+        [Fact]
         public void GibSorgusuListelenenMusterileriMukellefOlupOlmadiklarinaGoreIsaretler()
         {
             musteriler ekran = Ac<musteriler>("navMusteriler");
