@@ -43,6 +43,9 @@ namespace EFatura.Tests
             Adres = "http://127.0.0.1:" + port + "/";
             new sistemTanimlamalari().sistemGuncelle(false);
             clsTicariSistem.sistemParametreKaydet("EFATURAEARSIV", "EVET", "DEMO");
+            // Company DEMO's definitions, with the portal stand-in's address and user.
+            clsTicariSistem.sistemParametreKaydet("PORTALEPOSTA", "urn:mail:defaultpk@ornek-firma.example", "DEMO");
+            Db.Calistir("INSERT INTO ZZZ_E_FATURA_TANIMLARI (SIRKETKODU, VERGINUMARASI, KULLANICIADI, SIFRE, URL, URLIRSALIYE) VALUES ('DEMO', '1234567801', 'portal', 'portal123', '" + Adres + "', '" + Adres + "irsaliye')");
         }
 
         public void Dispose()
@@ -65,11 +68,7 @@ namespace EFatura.Tests
             this.o = o;
             o.Db.Baglan();
             frmGiris.sirketKodu = "DEMO";
-            frmGiris.portalUser = "portal";
-            frmGiris.portalSifre = "portal123";
-            frmGiris.portalUrl = o.Adres;
-            frmGiris.bizimVergiNoTCKimlikNo = "1234567801";
-            frmGiris.gondericiBirimPostaKutusu = "urn:mail:defaultpk@ornek-firma.example";
+            using (frmGiris giris = new frmGiris()) giris.firmaBilgileriYukle();
             o.Db.Calistir("DELETE FROM ZZZ_EFATURA_CARI_HESAPLAR");
             // Customers not yet marked: every one but 120.01.001. The portal knows 3334445556 (120.01.002).
             o.Db.Calistir("UPDATE MUSTERI SET EFATURA=0, EFATURATIPI='' WHERE MUSTERIKODU<>'120.01.001'");
