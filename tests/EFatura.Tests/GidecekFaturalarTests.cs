@@ -68,6 +68,12 @@ namespace EFatura.Tests
             servis.Kill();
             servis.WaitForExit();
             Db.Dispose();
+            Directory.Delete(Portal, true);
+            // without MONO_IOMAP the program's "\\" paths are file names in the temp folder
+            foreach (string e in Directory.GetFileSystemEntries(Path.GetTempPath(), Path.GetFileName(Klasor) + "*"))
+            {
+                if (Directory.Exists(e)) Directory.Delete(e, true); else File.Delete(e);
+            }
         }
     }
 
