@@ -1,6 +1,7 @@
 using System;
 using System.Data;
 using System.Data.SqlClient;
+using System.Linq;
 using System.Windows.Forms;
 
 namespace EFatura
@@ -59,10 +60,13 @@ namespace EFatura
 
         private void btnKaydet_Click(object sender, EventArgs e)
         {
+            // The row being typed is still pending in the grid's list until its edit ends.
             gridEslesme.EndEdit();
+            this.BindingContext[eslesmeler].EndCurrentEdit();
             try
             {
-                sda.Update(eslesmeler);
+                // A row left without a stock code, such as one the grid's new row leaves behind, is not saved.
+                sda.Update(eslesmeler.Rows.Cast<DataRow>().Where(dr => dr.RowState == DataRowState.Deleted || dr["mcod_stokkod"].ToString().Trim() != "").ToArray());
                 this.Close();
             }
             catch (Exception ex)

@@ -253,8 +253,19 @@ namespace EFatura.Tests
                 frmMusteriEsleme f = Application.OpenForms.OfType<frmMusteriEsleme>().FirstOrDefault();
                 if (f == null) return;
                 diyalog.Stop();
-                ((DataTable)Ortam.Alan<DataGridView>(f, "gridEslesme").DataSource).Rows.Add("STK001", "YLM-1", "Kağıt (Ali Yılmaz)");
+                // Typed into the grid's new row, the last cell still in edit.
+                DataGridView g = Ortam.Alan<DataGridView>(f, "gridEslesme");
+                string[] degerler = { "STK001", "YLM-1", "Kağıt (Ali Yılmaz)" };
+                g.CurrentCell = g[0, g.NewRowIndex];
+                for (int i = 0; i < 3; i++)
+                {
+                    g.CurrentCell = g[i, g.CurrentCell.RowIndex];
+                    g.BeginEdit(true);
+                    g.EditingControl.Text = degerler[i];
+                    g.NotifyCurrentCellDirty(true);
+                }
                 Ortam.Cagir(f, "btnKaydet_Click", null, EventArgs.Empty);
+                f.Close();
             };
             diyalog.Start();
             Ortam.Cagir(ekran, "seçiliMüşteriyeKarşıKoduTanımlaToolStripMenuItem_Click", null, EventArgs.Empty);
