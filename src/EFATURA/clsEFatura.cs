@@ -121,6 +121,32 @@ namespace EFatura
             }
         }
 
+        /// <summary>
+        /// The company's documents of this direction ("IN": addressed to it, "OUT": sent by it) and
+        /// kind that the portal holds, each with its number, date, parties, amount and state; with
+        /// icerikle, also their UBL content. Tells the user when the portal can't be asked and
+        /// returns none.
+        /// </summary>
+        public INVOICE[] gelenGidenBelgeler(string gelenGidenFaturaYonu, eIslemBelgeSenaryoTipi belgeTipi, bool icerikle)
+        {
+            try
+            {
+                if (portal == null) throw new InvalidOperationException("portal oturumu açık değil.");
+                GetInvoiceRequest istek = new GetInvoiceRequest
+                {
+                    SESSION_ID = oturumNo,
+                    INVOICE_SEARCH_KEY = new GetInvoiceRequestINVOICE_SEARCH_KEY { DIRECTION = gelenGidenFaturaYonu, TYPE = belgeTipi == eIslemBelgeSenaryoTipi.EIRSALIYE ? "IRSALIYE" : "FATURA" },
+                    HEADER_ONLY = icerikle ? "N" : "Y"
+                };
+                return portalCagir(() => portal.GetInvoice(new EDM_GetInvoiceRequestMessage { GetInvoiceRequest = istek })).GetInvoiceResponse.INVOICE ?? new INVOICE[0];
+            }
+            catch (Exception ex)
+            {
+                MessageBox.Show("Portaldan belgeler alınamadı: " + hataMetni(ex));
+                return new INVOICE[0];
+            }
+        }
+
         private USER[] mukellefAra(USER aranan)
         {
             if (portal == null) return new USER[0];

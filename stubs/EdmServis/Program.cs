@@ -1,16 +1,18 @@
 // EdmServis: stand-in for the integrator's e-invoice web service (the EFaturaEDMPort contract that clsEFatura
 // calls), so the program can run and be tested on this machine. It is not the real service: a SOAP 1.1 server
 // over HTTP on 127.0.0.1 that answers the operations clsEFatura calls (LoginRequest, LogoutRequest,
-// CheckUserRequest, SendInvoiceRequest) from the files in its data folder; any other operation gets a fault.
+// CheckUserRequest, SendInvoiceRequest, GetInvoiceRequest) from the files in its data folder; any other operation gets a fault.
 //   mono EdmServis.exe PORT DATAFOLDER
 // Data folder (lines starting with # are comments; files are read on every request, so edits apply at once):
 //   kullanicilar.txt   portal users, one a line:              USER;PASSWORD;company VKN
 //   mukellefler.txt    registered taxpayers, one mailbox a line: VKN;ALIAS;TITLE;TYPE;REGISTER_TIME
-//   belgeler.txt       documents held, one a line:            UUID;ID;KIND;SENDER_VKN;SENDER_ALIAS;RECEIVER_VKN;RECEIVER_ALIAS;ISSUE_DATE;STATUS;SUBSTATUS
+//   belgeler.txt       documents held, one a line:            UUID;ID;KIND;SENDER_VKN;SENDER_ALIAS;RECEIVER_VKN;RECEIVER_ALIAS;ISSUE_DATE;STATUS;SUBSTATUS[;ARCHIVED]
 //   belgeler\UUID.xml  their UBL content
 // SendInvoice appends to belgeler.txt; lines may also be added or their status changed by hand, as a counterparty
 // or the tax office would. A user's outgoing documents are those whose SENDER_VKN is its company's VKN, its
-// incoming ones those whose RECEIVER_VKN is.
+// incoming ones those whose RECEIVER_VKN is. KIND is FATURA or IRSALIYE. STATUS: outgoing SEND (SUBSTATUS SUCCEED,
+// WAIT_APPLICATION_RESPONSE, FAILED...), ACCEPTED or REJECTED by the receiver; incoming RECEIVE, ACCEPT or REJECT
+// (our answer). ARCHIVED Y puts a document in the archive.
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -50,6 +52,7 @@ namespace EdmServis
                 { "LogoutRequest", Logout },
                 { "CheckUserRequest", CheckUser },
                 { "SendInvoiceRequest", SendInvoice },
+                { "GetInvoiceRequest", GetInvoice },
             };
             dinleyici.Prefixes.Add("http://127.0.0.1:" + port + "/");
             dinleyici.Start();
@@ -160,6 +163,37 @@ namespace EdmServis
                 cevap.Add(new XElement(T + "INVOICE", new XElement(T + "ID", Deger(ubl, "ID")), new XElement(T + "UUID", uuid), new XElement(T + "STATUS", "SEND")));
             }
             return cevap;
+        }
+
+        // The user's company's documents of one direction (IN: received, OUT: sent) and kind, with their state, the
+        // parties' titles and the amount from the UBL file, and the file itself unless HEADER_ONLY is Y.
+        XElement GetInvoice(XElement istek)
+        {
+            string[] k = Kullanici(istek);
+            bool gelen = Deger(istek, "INVOICE_SEARCH_KEY", "DIRECTION") == "IN";
+            string tur = Deger(istek, "INVOICE_SEARCH_KEY", "TYPE");
+            bool icerikle = Deger(istek, "HEADER_ONLY") != "Y";
+            XElement cevap = new XElement(T + "GetInvoiceResponse");
+            foreach (string[] b in Satirlar("belgeler.txt").Where(b => b.Length >= 10 && b[2] == tur && b[gelen ? 5 : 3] == k[2]))
+            {
+                string dosya = Path.Combine(klasor, "belgeler", b[0] + ".xml");
+                XElement ubl = File.Exists(dosya) ? XDocument.Load(dosya).Root : new XElement("yok");
+                XElement basliklar = new XElement(T + "HEADER", new XElement(T + "SENDER", b[3]), new XElement(T + "RECEIVER", b[5]),
+                    new XElement(T + "SUPPLIER", Unvan(ubl, "SupplierParty")), new XElement(T + "CUSTOMER", Unvan(ubl, "CustomerParty")),
+                    new XElement(T + "ISSUE_DATE", b[7]), new XElement(T + "PAYABLE_AMOUNT", Deger(ubl, "LegalMonetaryTotal", "PayableAmount")),
+                    new XElement(T + "SUBSTATUS", b[9]), new XElement(T + "ARCHIVED", b.Length > 10 && b[10] == "Y" ? "true" : "false"));
+                XElement belge = new XElement(T + "INVOICE", new XElement(T + "ID", b[1]), new XElement(T + "UUID", b[0]), new XElement(T + "STATUS", b[8]), basliklar);
+                if (icerikle && File.Exists(dosya)) belge.Add(new XElement(T + "CONTENT", Convert.ToBase64String(File.ReadAllBytes(dosya))));
+                cevap.Add(belge);
+            }
+            return cevap;
+        }
+
+        // The name of the UBL party whose element ends so (AccountingSupplierParty, DespatchSupplierParty...), or "".
+        static string Unvan(XElement ubl, string taraf)
+        {
+            XElement p = ubl.Elements().FirstOrDefault(e => e.Name.LocalName.EndsWith(taraf));
+            return p == null ? "" : Deger(p, "Party", "PartyName", "Name").Trim();
         }
 
         // The users line of the request's session.

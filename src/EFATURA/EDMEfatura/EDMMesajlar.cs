@@ -1,5 +1,5 @@
 // Message contract types of the EFaturaEDMPort interface (EFaturaEDMPort.cs), written for this port: the
-// operations clsEFatura calls (Login, Logout, CheckUser, SendInvoice) carry only the members it uses; the other
+// operations clsEFatura calls (Login, Logout, CheckUser, SendInvoice, GetInvoice) carry only the members it uses; the other
 // operations' messages are empty. Body members also carry XmlElement(Namespace) and the fault detail a
 // DataContract, which Mono's WCF client needs (shared notes: wcf-under-mono.md).
 namespace EFatura.EDMEfatura {
@@ -66,8 +66,42 @@ namespace EFatura.EDMEfatura {
         
         public string STATUS;
         
+        public INVOICEHEADER HEADER;
+        
         [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
         public byte[] CONTENT;
+    }
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://tempuri.org/")]
+    public partial class INVOICEHEADER {
+        
+        public string SENDER;
+        
+        public string RECEIVER;
+        
+        public string SUPPLIER;
+        
+        public string CUSTOMER;
+        
+        public string ISSUE_DATE;
+        
+        public string PAYABLE_AMOUNT;
+        
+        public string SUBSTATUS;
+        
+        public bool ARCHIVED;
+    }
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="http://tempuri.org/")]
+    public partial class GetInvoiceRequestINVOICE_SEARCH_KEY {
+        
+        public string DIRECTION;
+        
+        public string TYPE;
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0")]
@@ -128,6 +162,25 @@ namespace EFatura.EDMEfatura {
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://tempuri.org/")]
     public partial class SendInvoiceResponse {
+        
+        [System.Xml.Serialization.XmlElementAttribute("INVOICE")]
+        public INVOICE[] INVOICE;
+    }
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://tempuri.org/")]
+    public partial class GetInvoiceRequest : REQUEST {
+        
+        public GetInvoiceRequestINVOICE_SEARCH_KEY INVOICE_SEARCH_KEY;
+        
+        public string HEADER_ONLY;
+    }
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://tempuri.org/")]
+    public partial class GetInvoiceResponse {
         
         [System.Xml.Serialization.XmlElementAttribute("INVOICE")]
         public INVOICE[] INVOICE;
@@ -214,11 +267,19 @@ namespace EFatura.EDMEfatura {
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
     [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
     public partial class EDM_GetInvoiceRequestMessage {
+        
+        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://tempuri.org/", Order=0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace="http://tempuri.org/")]
+        public GetInvoiceRequest GetInvoiceRequest;
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
     [System.ServiceModel.MessageContractAttribute(IsWrapped=false)]
     public partial class EDM_GetInvoiceResponse {
+        
+        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://tempuri.org/", Order=0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace="http://tempuri.org/")]
+        public GetInvoiceResponse GetInvoiceResponse;
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
