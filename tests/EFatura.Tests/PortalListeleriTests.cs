@@ -85,7 +85,8 @@ namespace EFatura.Tests
             }
             DataRow satir = Ac("navOnayBekleyenlerEfaturaGidenler").Rows[0];
             Assert.Equal("FG2|2024-03-02|1234567807|C1234567807|200.00|Fatura Gönderimi|Ticari Fatura Alıcıdan Cevap Bekleniyor", string.Join("|", satir.ItemArray));
-            Assert.Equal("3334445556 S3334445556", Ac("navOnaylananlarEfaturaGelenler").Rows[0]["VERGINUMARASI"] + " " + Ac("navOnaylananlarEfaturaGelenler").Rows[0]["UNVAN"]);
+            satir = Ac("navOnaylananlarEfaturaGelenler").Rows[0];
+            Assert.Equal("3334445556 S3334445556", satir["VERGINUMARASI"] + " " + satir["UNVAN"]);
         }
 
         [Fact]
