@@ -449,7 +449,7 @@ namespace EFatura
             gelenveGidenFaturalarPortal.gelenGidenFaturaYonu = "OUT";
             gelenveGidenFaturalarPortal.eIslemTipimiz = eIslemBelgeSenaryoTipi.EIRSALIYE;
 
-            gelenveGidenFaturalarPortal.islemAdi = "Reddedilmiş Giden Faturalarımız";
+            gelenveGidenFaturalarPortal.islemAdi = "Reddedilmiş Giden Irsaliyelerimiz";
             gelenveGidenFaturalarPortal.islemTipimiz = islemTipi.Reddedilen;
 
             gelenveGidenFaturalarPortal fGeGi = new gelenveGidenFaturalarPortal();
