@@ -333,6 +333,7 @@ Public Class Form1
             If veri2tutar >= 100 And veri2tutar < 1000 Then veri2tutar = "     " & veri2tutar
             If veri2tutar >= 1000 And veri2tutar < 10000 Then veri2tutar = "    " & veri2tutar
             If veri2tutar >= 10000 And veri2tutar < 100000 Then veri2tutar = "   " & veri2tutar
+            veri2tutar = veri2tutar.Replace(".", "")
 
 
             veri2birfiyat = liste2.Item(5, j).Value
@@ -346,7 +347,7 @@ Public Class Form1
             If veri2birfiyat >= 100 And veri2birfiyat < 1000 Then veri2birfiyat = "         " & veri2birfiyat
             If veri2birfiyat >= 1000 And veri2birfiyat < 10000 Then veri2birfiyat = "        " & veri2birfiyat
             If veri2birfiyat >= 10000 And veri2birfiyat < 100000 Then veri2birfiyat = "       " & veri2birfiyat
-            veri2birfiyat = veri2birfiyat.Replace(",", ".")
+            veri2birfiyat = veri2birfiyat.Replace(".", "").Replace(",", ".")
             Dim veri2br As String
 
             'FİRSATEİ BÖLMESİ

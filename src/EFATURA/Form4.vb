@@ -91,10 +91,9 @@ Public Class Form4
 
             sutun = 0
 
-            ' Page one draws grid rows 0 to 3, one receipt every 290 units down (offsets 0, 290,
-            ' 580, 870, in hundredths of an inch). The grid needs at least four rows or Item
-            ' throws.
-            For satir = 0 To 3
+            ' Page one draws grid rows 0 to 3, or as many as there are, one receipt every 290
+            ' units down (offsets 0, 290, 580, 870, in hundredths of an inch).
+            For satir = 0 To Math.Min(3, BelgeSayısı.Text - 1)
                 Dim tarih As String = liste.Item(0, satir).Value
                 Dim Mak As String = liste.Item(1, satir).Value
                 Dim ünv As String = liste.Item(2, satir).Value
@@ -151,10 +150,9 @@ Public Class Form4
                 sutun = sutun + 290
             Next
             sutun = 0
-            ' The next PrintPage call takes the Else branch, which decides whether any further
-            ' page has content.
-            Sayfa = Sayfa + 1
-            e.HasMorePages = True
+            ' Further pages hold the rows after the fourth; with four or fewer the job ends here.
+            e.HasMorePages = BelgeSayısı.Text > 4
+            Sayfa = If(e.HasMorePages, Sayfa + 1, 1)
             Exit Sub
         Else
             ' The text is converted to a number for this comparison. After page one, fewer than

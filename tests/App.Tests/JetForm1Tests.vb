@@ -108,7 +108,14 @@ Public Class JetForm1Tests
     <Fact>
     Public Sub KaydetWritesHeadersLinesLookupsAndDiscounts()
         Using data As New SampleFolder()
-            Saved(data).Close()
+            Dim form As New Global.EFATURA.Form1()
+            form.Show()
+            Press(form, "OKU")
+            Dim pepsi = form.liste2.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells(0).Value = "PEP0001" AndAlso r.Cells(1).Value = "10001")
+            pepsi.Cells(4).Value = 1200
+            pepsi.Cells(5).Value = 1250.75
+            Press(form, "KAYDET")
+            form.Close()
             Assert.Equal("Kayıt işlemi yapıldı.", data.Messages.Last())
             Assert.Equal({
                 "PEP0001|07|05|120 01 001|ÖRNEK BAKKAL|84,5|99,71|||Temsilci:ALİ / Plaka:34 ABC 01-MEHMET YILMAZ|Ödeme Şekli:NAKİT - 2 Kapak/Kupon Alınmıştır.",
@@ -118,7 +125,7 @@ Public Class JetForm1Tests
                     coalesce([1 Alt İskonto Tipi],'')||coalesce([2 Alt İskonto Tipi],''),
                     coalesce(nullif([1 Alt İskonto Tutarı],''),[2 Alt İskonto Tutarı]),Bilgi1,Bilgi2 FROM DSOFT_SFATURAB"))
             Assert.Equal({
-                "PEP0001|10001|*PEPSI KOLA 1 LT|AD|      12,0000|           5.000000|              60,00|18.0|0,00|0,00|0,00",
+                "PEP0001|10001|*PEPSI KOLA 1 LT|AD|    1200,0000|        1250.750000|              60,00|18.0|0,00|0,00|0,00",
                 "PEP0001|10002|YEDIGUN 1L|AD|       6,0000|           4.500000|              27,00|18.0|2,50|0,00|0,00",
                 "PEP0002|10001|*PEPSI KOLA 1 LT|AD|      24,0000|           5.000000|             120,00|18.0|0,00|0,00|0,00",
                 "PEP0003|10003|*LIPTON ICE TEA 24x330|KO|       2,0000|          40.000000|              80,00|8.0|0,00|0,00|0,00"},

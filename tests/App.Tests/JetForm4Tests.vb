@@ -22,11 +22,19 @@ Public Class JetForm4Tests
         End Using
     End Sub
 
-    ' Four receipts fit a page, 290 hundredths of an inch apart, each headed by its title line.
-    <Fact>
-    Public Sub YazdirPreviewsEveryReceipt()
+    ' Four receipts fit a page, 290 hundredths of an inch apart, each headed by its title line;
+    ' fewer than four print on one page, with no error and no blank page after it.
+    <Theory>
+    <InlineData(7, 2)>
+    <InlineData(3, 1)>
+    Public Sub YazdirPreviewsEveryReceipt(count As Integer, pages As Integer)
         Using data As New SampleFolder()
             Dim form = Read(data)
+            Dim table = CType(form.liste.DataSource, DataSet).Tables("sheet1")
+            Do While table.Rows.Count > count
+                table.Rows.RemoveAt(count)
+            Loop
+            form.BelgeSayısı.Text = count
             JetForm1Tests.Press(form, "YAZDIR")
             Dim receipts = 0
             For Each page In data.Pages
@@ -42,7 +50,7 @@ Public Class JetForm4Tests
                     If inked Then receipts += 1
                 Next
             Next
-            Assert.Equal({2, 7}, {data.Pages.Length, receipts})
+            Assert.Equal({pages, count}, {data.Pages.Length, receipts})
             form.Close()
         End Using
     End Sub
