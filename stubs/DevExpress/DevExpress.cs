@@ -39,10 +39,60 @@ namespace DevExpress.LookAndFeel
         public DefaultLookAndFeel(IContainer container) { container.Add(this); }
     }
 
+    // A skin is three colours here: back, accent (buttons, grid headers) and text. Choosing one
+    // recolours the open forms at once; XtraForms and PanelControl screens shown later take it then.
     public class UserLookAndFeel
     {
         public static UserLookAndFeel Default { get; } = new UserLookAndFeel();
-        public string SkinName { get; set; }
+
+        static readonly Dictionary<string, Color[]> skins = new Dictionary<string, Color[]>
+        {
+            { "DevExpress Style", new[] { Color.FromArgb(240, 240, 240), Color.FromArgb(210, 214, 222), Color.Black } },
+            { "Office 2007 Blue", new[] { Color.FromArgb(191, 219, 255), Color.FromArgb(101, 147, 207), Color.Black } },
+            { "Office 2007 Green", new[] { Color.FromArgb(206, 229, 200), Color.FromArgb(117, 160, 100), Color.Black } },
+            { "Office 2010 Silver", new[] { Color.FromArgb(233, 236, 240), Color.FromArgb(180, 186, 196), Color.Black } },
+            { "Black", new[] { Color.FromArgb(64, 64, 64), Color.FromArgb(30, 30, 30), Color.White } },
+            { "Blue", new[] { Color.FromArgb(207, 221, 238), Color.FromArgb(86, 125, 176), Color.Black } },
+            { "Caramel", new[] { Color.FromArgb(239, 228, 204), Color.FromArgb(190, 150, 90), Color.Black } },
+            { "Lilian", new[] { Color.FromArgb(232, 224, 242), Color.FromArgb(160, 140, 190), Color.Black } },
+            { "Money Twins", new[] { Color.FromArgb(212, 227, 242), Color.FromArgb(117, 152, 194), Color.Black } },
+            { "Seven", new[] { Color.FromArgb(232, 240, 248), Color.FromArgb(140, 170, 210), Color.Black } },
+        };
+        string skinName;
+
+        public string SkinName
+        {
+            get { return skinName; }
+            set
+            {
+                skinName = value;
+                foreach (Form f in Application.OpenForms) Apply(f);
+            }
+        }
+
+        internal void Apply(Control control)
+        {
+            Color[] c;
+            if (skinName == null || !skins.TryGetValue(skinName, out c)) return;
+            if (control is Form || control is DevExpress.XtraEditors.PanelControl || control is DevExpress.XtraEditors.GroupControl)
+            {
+                control.BackColor = c[0];
+                control.ForeColor = c[2];
+            }
+            else if (control is Button)
+            {
+                control.BackColor = c[1];
+            }
+            DataGridView grid = control as DataGridView;
+            if (grid != null)
+            {
+                grid.BackgroundColor = c[0];
+                grid.EnableHeadersVisualStyles = false;
+                grid.ColumnHeadersDefaultCellStyle.BackColor = c[1];
+                grid.ColumnHeadersDefaultCellStyle.ForeColor = c[2];
+            }
+            foreach (Control child in control.Controls) Apply(child);
+        }
     }
 }
 
@@ -117,6 +167,12 @@ namespace DevExpress.XtraEditors
     {
         public XtraForm() { Appearance = new AppearanceObject(this); }
         public AppearanceObject Appearance { get; private set; }
+
+        protected override void OnLoad(EventArgs e)
+        {
+            base.OnLoad(e);
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.Apply(this);
+        }
     }
 
     public class TextEditProperties : ISupportInitialize
@@ -191,6 +247,12 @@ namespace DevExpress.XtraEditors
     {
         public PanelControl() { Appearance = new AppearanceObject(this); BorderStyle = BorderStyle.FixedSingle; }
         public AppearanceObject Appearance { get; private set; }
+
+        protected override void OnControlAdded(ControlEventArgs e)
+        {
+            base.OnControlAdded(e);
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.Apply(e.Control);
+        }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -560,6 +622,17 @@ namespace DevExpress.XtraGrid
     using DevExpress.XtraGrid.Columns;
     using DevExpress.XtraGrid.Views.Grid;
 
+    // A check cell of a text column ("True"/"false"): its value is the text read as a bool, which
+    // Mono's check box paints from.
+    class CheckCell : DataGridViewCheckBoxCell
+    {
+        protected override object GetValue(int rowIndex)
+        {
+            bool tick;
+            return bool.TryParse(Convert.ToString(base.GetValue(rowIndex)), out tick) && tick;
+        }
+    }
+
     // A DataGridView that shows the bound table through the main view's columns; a view with no
     // columns gets one per data column. A check column's tick writes True/False back to the row.
     public class GridControl : Control, ISupportInitialize
@@ -575,7 +648,6 @@ namespace DevExpress.XtraGrid
         {
             Controls.Add(Table);
             Table.CellClick += (s, e) => OnClick(EventArgs.Empty);
-            Table.CellFormatting += Table_CellFormatting;
             Table.CellContentClick += Table_CellContentClick;
         }
 
@@ -607,7 +679,7 @@ namespace DevExpress.XtraGrid
                 Table.MultiSelect = MainView.OptionsSelection.MultiSelect;
                 foreach (GridColumn c in MainView.Columns.Where(c => c.Visible).OrderBy(c => c.VisibleIndex))
                 {
-                    DataGridViewColumn column = c.ColumnEdit is RepositoryItemCheckEdit ? (DataGridViewColumn)new DataGridViewCheckBoxColumn() : new DataGridViewTextBoxColumn();
+                    DataGridViewColumn column = c.ColumnEdit is RepositoryItemCheckEdit ? (DataGridViewColumn)new DataGridViewCheckBoxColumn { CellTemplate = new CheckCell() } : new DataGridViewTextBoxColumn();
                     column.DataPropertyName = c.FieldName;
                     column.HeaderText = c.Caption;
                     column.Name = c.Name;
@@ -617,16 +689,6 @@ namespace DevExpress.XtraGrid
                     Table.Columns.Add(column);
                 }
                 Table.DataSource = Rows;
-            }
-        }
-
-        void Table_CellFormatting(object sender, DataGridViewCellFormattingEventArgs e)
-        {
-            if (Table.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn)
-            {
-                bool tick;
-                e.Value = bool.TryParse(Convert.ToString(e.Value), out tick) && tick;
-                e.FormattingApplied = true;
             }
         }
 

@@ -61,6 +61,9 @@ namespace EFatura.Tests
             using (frmAnaMenuDevex menu = new frmAnaMenuDevex())
             {
                 menu.Show();
+                LinkLabel musteriler = (LinkLabel)menu.Controls.Find("navMusteriler", true)[0];
+                Ortam.Cagir(musteriler, "OnLinkClicked", new LinkLabelLinkClickedEventArgs(musteriler.Links[0]));
+                DataGridView liste = menu.Controls.Find("gridListe", true)[0].Controls.OfType<DataGridView>().Single();
                 ComboBox temalar = (ComboBox)menu.Controls.Find("barEditItemYukluTemalar", true)[0];
                 Ortam.Cagir(temalar, "OnDropDown", EventArgs.Empty);
                 Assert.Contains("Office 2007 Green", temalar.Items.Cast<object>());
@@ -69,6 +72,12 @@ namespace EFatura.Tests
                 Ortam.Cagir(temalar, "OnSelectionChangeCommitted", EventArgs.Empty);
                 Assert.Equal("Black", DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName);
                 Assert.Equal("Black", Ortam.Alan<BarEditItem>(menu, "barEditItemYukluTemalar").EditValue);
+                System.Drawing.Color[] siyah = { menu.BackColor, liste.BackgroundColor };
+
+                temalar.SelectedItem = "Caramel";
+                Ortam.Cagir(temalar, "OnSelectionChangeCommitted", EventArgs.Empty);
+                Assert.NotEqual(siyah[0], menu.BackColor);
+                Assert.NotEqual(siyah[1], liste.BackgroundColor);
                 menu.Hide();
             }
         }

@@ -159,6 +159,19 @@ namespace EFatura.Tests
             Assert.Equal(new[] { "A1003" }, Numaralar(ekran));
         }
 
+        // A click on a row's Seç box shows it ticked, and only the ticked row goes.
+        [Fact]
+        public void TiklananKutuIsaretliGorunurYalnizIsaretliGider()
+        {
+            gidecekFaturalar ekran = Ac("navGonderilecekEfaturalar");
+            DataGridView tablo = Ortam.Alan<Control>(ekran, "gridListe").Controls.OfType<DataGridView>().Single();
+            Ortam.Cagir(tablo, "OnCellContentClick", new DataGridViewCellEventArgs(0, 1));
+            Assert.Equal(new object[] { false, true, false }, tablo.Rows.Cast<DataGridViewRow>().Select(r => r.Cells[0].Value));
+
+            Ortam.Cagir(ekran, "btnGonder_Click", null, EventArgs.Empty);
+            Assert.Equal(new[] { "ABC2024000000001;FATURA;3334445556" }, PortaldakiGidenler());
+        }
+
         [Fact]
         public void EArsivDigerMusterilerinFaturalariniPostaKutusuzGonderir()
         {
