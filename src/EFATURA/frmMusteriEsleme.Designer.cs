@@ -35,10 +35,12 @@ namespace EFatura
             // 
             // gridEslesme
             // 
+            this.gridEslesme.AllowUserToAddRows = false;
             this.gridEslesme.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill;
             this.gridEslesme.Dock = System.Windows.Forms.DockStyle.Fill;
             this.gridEslesme.Name = "gridEslesme";
             this.gridEslesme.TabIndex = 0;
+            this.gridEslesme.CellBeginEdit += new System.Windows.Forms.DataGridViewCellCancelEventHandler(this.gridEslesme_CellBeginEdit);
             // 
             // btnKaydet
             // 

@@ -52,10 +52,20 @@ namespace EFatura
             {
                 MessageBox.Show(ex.Message);
             }
+            // New codes are typed into an empty last row of the table itself: under Mono the grid's own
+            // new row is bound to no list item from the second one on, so its cells can't be committed.
+            eslesmeler.Rows.Add();
             gridEslesme.DataSource = eslesmeler;
             gridEslesme.Columns["mcod_stokkod"].HeaderText = "Stok Kodu";
             gridEslesme.Columns["mcod_caristok_kod"].HeaderText = "Müşterinin Stok Kodu";
             gridEslesme.Columns["mcod_caristok_ismi"].HeaderText = "Müşterinin Stok Adı";
+        }
+
+        private void gridEslesme_CellBeginEdit(object sender, DataGridViewCellCancelEventArgs e)
+        {
+            // Typing into the empty last row gives the next code its own empty row.
+            if (e.RowIndex == gridEslesme.Rows.Count - 1)
+                eslesmeler.Rows.Add();
         }
 
         private void btnKaydet_Click(object sender, EventArgs e)
@@ -65,7 +75,7 @@ namespace EFatura
             this.BindingContext[eslesmeler].EndCurrentEdit();
             try
             {
-                // A row left without a stock code, such as one the grid's new row leaves behind, is not saved.
+                // A row left without a stock code, such as the empty last row, is not saved.
                 sda.Update(eslesmeler.Rows.Cast<DataRow>().Where(dr => dr.RowState == DataRowState.Deleted || dr["mcod_stokkod"].ToString().Trim() != "").ToArray());
                 this.Close();
             }

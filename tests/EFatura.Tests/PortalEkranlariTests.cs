@@ -253,16 +253,16 @@ namespace EFatura.Tests
                 frmMusteriEsleme f = Application.OpenForms.OfType<frmMusteriEsleme>().FirstOrDefault();
                 if (f == null) return;
                 diyalog.Stop();
-                // Typed into the grid's new row, the last cell still in edit.
+                // Three rows typed as a user does: click the empty last row, then a key starts each
+                // cell's edit and Tab moves on, from a row's last cell to the next row.
                 DataGridView g = Ortam.Alan<DataGridView>(f, "gridEslesme");
-                string[] degerler = { "STK001", "YLM-1", "Kağıt (Ali Yılmaz)" };
-                g.CurrentCell = g[0, g.NewRowIndex];
-                for (int i = 0; i < 3; i++)
+                string[] degerler = { "STK001", "YLM-1", "Kağıt (Ali Yılmaz)", "STK002", "YLM-2", "Kalem", "STK003", "YLM-3", "Silgi" };
+                g.CurrentCell = g[0, g.Rows.Count - 1];
+                foreach (string deger in degerler)
                 {
-                    g.CurrentCell = g[i, g.CurrentCell.RowIndex];
                     g.BeginEdit(true);
-                    g.EditingControl.Text = degerler[i];
-                    g.NotifyCurrentCellDirty(true);
+                    g.EditingControl.Text = deger;
+                    Ortam.Cagir(g, "ProcessDialogKey", Keys.Tab);
                 }
                 Ortam.Cagir(f, "btnKaydet_Click", null, EventArgs.Empty);
                 f.Close();
@@ -273,6 +273,9 @@ namespace EFatura.Tests
             clsTicariSistem ticari = new clsTicariSistem();
             Assert.Equal("YLM-1", ticari.karsiStokKodu("STK001", "120.02.002"));
             Assert.Equal("Kağıt (Ali Yılmaz)", ticari.karsiStokAdi("STK001", "120.02.002"));
+            Assert.Equal("YLM-2", ticari.karsiStokKodu("STK002", "120.02.002"));
+            Assert.Equal("Silgi", ticari.karsiStokAdi("STK003", "120.02.002"));
+            Assert.Equal("3", Oku("SELECT COUNT(*) FROM MULTIKOD_TANIMLARI WHERE mcod_carikod='120.02.002'"));
             Assert.Equal("ORN-A4", ticari.karsiStokKodu("STK001", "120.01.001"));
         }
     }
