@@ -4,5 +4,5 @@
 # default queue "Yazici", which nothing is sent to (the preview only draws pages).
 set -e
 pgrep -x cupsd >/dev/null || cupsd
-for i in 1 2 3 4 5 6 7 8 9 10; do lpstat -r >/dev/null 2>&1 && break; sleep 1; done
+for i in $(seq 30); do lpstat -r 2>/dev/null | grep -q "scheduler is running" && break; sleep 1; done
 lpstat -d 2>/dev/null | grep -q Yazici || { lpadmin -p Yazici -E -v ipp://localhost/printers/none; lpadmin -d Yazici; }
