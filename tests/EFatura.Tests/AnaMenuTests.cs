@@ -89,6 +89,7 @@ namespace EFatura.Tests
             menu.Show();
             Button kapat = (Button)menu.Controls.Find("btnKapat", true)[0];
             kapat.PerformClick();
+            Application.DoEvents(); // takes the quit that Application.Exit posts, as the program's own loop does; left, it ends the next test's dialog at once
             Assert.True(menu.IsDisposed);
             Assert.Empty(Application.OpenForms.Cast<Form>());
         }
