@@ -14,33 +14,8 @@ rm -rf Z: z: Z:\\* z:\\* EFATURA_SATIS.mdb
 tmp=$(mktemp -d)
 cat > "$tmp/sample.cs" <<'EOF'
 using System.Linq;
-using Mono.Data.Sqlite;
-using NPOI.HSSF.UserModel;
 
-static class Sample {
-static void Db(string file, string sql) {
-    using (var c = new SqliteConnection("Data Source=" + file)) {
-        c.Open();
-        var cmd = c.CreateCommand(); cmd.CommandText = sql; cmd.ExecuteNonQuery();
-    }
-}
-static void Xls(string file, string sheet, object[][] rows) {
-    var book = new HSSFWorkbook();
-    var s = book.CreateSheet(sheet);
-    var date = book.CreateCellStyle(); date.DataFormat = book.CreateDataFormat().GetFormat("dd.mm.yyyy");
-    for (int r = 0; r < rows.Length; r++) {
-        var row = s.CreateRow(r);
-        for (int c = 0; c < rows[r].Length; c++) {
-            var v = rows[r][c];
-            if (v == null) continue;
-            var cell = row.CreateCell(c);
-            if (v is string) cell.SetCellValue((string)v);
-            else if (v is System.DateTime) { cell.SetCellValue((System.DateTime)v); cell.CellStyle = date; }
-            else cell.SetCellValue(System.Convert.ToDouble(v));
-        }
-    }
-    using (var f = System.IO.File.Create(file)) book.Write(f);
-}
+static partial class Sample {
 // An Access XML data export: one element per row named after its table, one child per column
 // (a null column is left out, as Access does).
 static void Xml(string file, string[] tables, string[][] columns, object[][] rows) {
@@ -124,7 +99,7 @@ Xls(@"C:\EFATURA\TRENDYOL\TRENDYOL.xls", "Tedarikci_Siparisleri", new[] {
 }
 }
 EOF
-mcs -nologo -out:"$tmp/sample.exe" -r:System.Data -r:/usr/lib/mono/4.5/Mono.Data.Sqlite.dll -r:"$bin/NPOI.Core.dll" "$tmp/sample.cs"
+mcs -nologo -out:"$tmp/sample.exe" -r:System.Data -r:/usr/lib/mono/4.5/Mono.Data.Sqlite.dll -r:"$bin/NPOI.Core.dll" "$tmp/sample.cs" "$here/sample-files.cs"
 MONO_PATH="$bin" mono "$tmp/sample.exe"
 rm -rf "$tmp"
 # The relative EFATURA_SATIS.mdb of MICROS_SATIS's KAYDET is C:\EFATURA\EFATURA_SATIS.mdb from C:\EFATURA.

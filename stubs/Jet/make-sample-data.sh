@@ -12,34 +12,7 @@ mkdir -p "$1" && cd "$1"
 rm -rf C: C:\\* EFATURA.mdb
 tmp=$(mktemp -d)
 cat > "$tmp/sample.cs" <<'EOF'
-using Mono.Data.Sqlite;
-using NPOI.HSSF.UserModel;
-using NPOI.SS.UserModel;
-
-static class Sample {
-static void Db(string file, string sql) {
-    using (var c = new SqliteConnection("Data Source=" + file)) {
-        c.Open();
-        var cmd = c.CreateCommand(); cmd.CommandText = sql; cmd.ExecuteNonQuery();
-    }
-}
-static void Xls(string file, string sheet, object[][] rows) {
-    var book = new HSSFWorkbook();
-    var s = book.CreateSheet(sheet);
-    var date = book.CreateCellStyle(); date.DataFormat = book.CreateDataFormat().GetFormat("dd.mm.yyyy");
-    for (int r = 0; r < rows.Length; r++) {
-        var row = s.CreateRow(r);
-        for (int c = 0; c < rows[r].Length; c++) {
-            var v = rows[r][c];
-            if (v == null) continue;
-            var cell = row.CreateCell(c);
-            if (v is string) cell.SetCellValue((string)v);
-            else if (v is System.DateTime) { cell.SetCellValue((System.DateTime)v); cell.CellStyle = date; }
-            else cell.SetCellValue(System.Convert.ToDouble(v));
-        }
-    }
-    using (var f = System.IO.File.Create(file)) book.Write(f);
-}
+static partial class Sample {
 static void Main() {
 var d = new System.DateTime(2019, 7, 5);
 Db(@"C:\EFATURA\EFATURA.mdb", @"CREATE TABLE DSOFT_SFATURAB ([Belge No] TEXT, [Ay] TEXT, [Gün] TEXT, [Cari Kodu] TEXT,
@@ -84,7 +57,7 @@ Xls(@"C:\EFATURA\MAKBUZ\MAKBUZ.xls", "Sayfa1", new[] {
 }
 }
 EOF
-mcs -nologo -out:"$tmp/sample.exe" -r:System.Data -r:/usr/lib/mono/4.5/Mono.Data.Sqlite.dll -r:"$bin/NPOI.Core.dll" "$tmp/sample.cs"
+mcs -nologo -out:"$tmp/sample.exe" -r:System.Data -r:/usr/lib/mono/4.5/Mono.Data.Sqlite.dll -r:"$bin/NPOI.Core.dll" "$tmp/sample.cs" "$here/sample-files.cs"
 MONO_PATH="$bin" mono "$tmp/sample.exe"
 rm -rf "$tmp"
 # The relative EFATURA.mdb of KAYDET is C:\EFATURA\EFATURA.mdb when the tools run from C:\EFATURA.
