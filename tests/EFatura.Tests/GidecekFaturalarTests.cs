@@ -3,8 +3,6 @@ using System.Data;
 using System.Diagnostics;
 using System.IO;
 using System.Linq;
-using System.Net;
-using System.Net.Sockets;
 using System.Windows.Forms;
 using System.Xml.Linq;
 using Xunit;
@@ -25,19 +23,7 @@ namespace EFatura.Tests
 
         public GonderimOrtami()
         {
-            string root = AppDomain.CurrentDomain.BaseDirectory;
-            while (!File.Exists(Path.Combine(root, "EFatura.sln"))) root = Path.GetDirectoryName(root);
-            Directory.CreateDirectory(Portal);
-            foreach (string f in Directory.GetFiles(Path.Combine(root, "stubs", "EdmServis", "data"))) File.Copy(f, Path.Combine(Portal, Path.GetFileName(f)));
-            var probe = new TcpListener(IPAddress.Loopback, 0);
-            probe.Start();
-            int port = ((IPEndPoint)probe.LocalEndpoint).Port;
-            probe.Stop();
-            // its own process, as when the program runs
-            servis = Process.Start(new ProcessStartInfo("mono", "\"" + typeof(EdmServis.Servis).Assembly.Location + "\" " + port + " \"" + Portal + "\"")
-            { UseShellExecute = false, RedirectStandardOutput = true });
-            servis.StandardOutput.ReadLine();
-            adres = "http://127.0.0.1:" + port + "/";
+            servis = Ortam.PortalBaslat(Portal, out adres);
             Ayarla();
             new sistemTanimlamalari().sistemGuncelle(false);
             Db.Calistir("DELETE FROM ZZZ_EFATURA_CARI_HESAPLAR");

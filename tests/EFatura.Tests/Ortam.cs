@@ -1,4 +1,8 @@
 using System;
+using System.Diagnostics;
+using System.IO;
+using System.Net;
+using System.Net.Sockets;
 using System.Reflection;
 using Xunit;
 
@@ -27,6 +31,30 @@ namespace EFatura.Tests
         public static void Cagir(object nesne, string ad, params object[] degerler)
         {
             nesne.GetType().GetMethod(ad, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(nesne, degerler);
+        }
+
+        /// <summary>
+        /// The portal stand-in in its own process, as when the program runs, over a copy of its sample
+        /// data in klasor, on a free loopback port; returned once it answers there.
+        /// </summary>
+        public static Process PortalBaslat(string klasor, out string adres)
+        {
+            string root = AppDomain.CurrentDomain.BaseDirectory;
+            while (!File.Exists(Path.Combine(root, "EFatura.sln"))) root = Path.GetDirectoryName(root);
+            Directory.CreateDirectory(klasor);
+            foreach (string f in Directory.GetFiles(Path.Combine(root, "stubs", "EdmServis", "data"))) File.Copy(f, Path.Combine(klasor, Path.GetFileName(f)));
+            var probe = new TcpListener(IPAddress.Loopback, 0);
+            probe.Start();
+            int port = ((IPEndPoint)probe.LocalEndpoint).Port;
+            probe.Stop();
+            Process servis = Process.Start(new ProcessStartInfo("mono", "\"" + typeof(EdmServis.Servis).Assembly.Location + "\" " + port + " \"" + klasor + "\"") { UseShellExecute = false });
+            for (int i = 0; i < 100; i++)
+            {
+                try { new TcpClient("127.0.0.1", port).Close(); break; }
+                catch (SocketException) { System.Threading.Thread.Sleep(100); }
+            }
+            adres = "http://127.0.0.1:" + port + "/";
+            return servis;
         }
     }
 }

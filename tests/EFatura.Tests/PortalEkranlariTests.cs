@@ -4,8 +4,6 @@ using System.Data.SqlClient;
 using System.Diagnostics;
 using System.IO;
 using System.Linq;
-using System.Net;
-using System.Net.Sockets;
 using System.Windows.Forms;
 using DevExpress.XtraEditors;
 using DevExpress.XtraGrid;
@@ -26,21 +24,7 @@ namespace EFatura.Tests
 
         public PortalOrtami()
         {
-            string root = AppDomain.CurrentDomain.BaseDirectory;
-            while (!File.Exists(Path.Combine(root, "EFatura.sln"))) root = Path.GetDirectoryName(root);
-            Directory.CreateDirectory(Portal);
-            foreach (string f in Directory.GetFiles(Path.Combine(root, "stubs", "EdmServis", "data"))) File.Copy(f, Path.Combine(Portal, Path.GetFileName(f)));
-            var probe = new TcpListener(IPAddress.Loopback, 0);
-            probe.Start();
-            int port = ((IPEndPoint)probe.LocalEndpoint).Port;
-            probe.Stop();
-            servis = Process.Start(new ProcessStartInfo("mono", "\"" + typeof(EdmServis.Servis).Assembly.Location + "\" " + port + " \"" + Portal + "\"") { UseShellExecute = false });
-            for (int i = 0; i < 100; i++)
-            {
-                try { new TcpClient("127.0.0.1", port).Close(); break; }
-                catch (SocketException) { System.Threading.Thread.Sleep(100); }
-            }
-            Adres = "http://127.0.0.1:" + port + "/";
+            servis = Ortam.PortalBaslat(Portal, out Adres);
             new sistemTanimlamalari().sistemGuncelle(false);
             clsTicariSistem.sistemParametreKaydet("EFATURAEARSIV", "EVET", "DEMO");
             // Company DEMO's definitions, with the portal stand-in's address and user.
