@@ -106,8 +106,8 @@ namespace EFatura
         }
 
         /// <summary>
-        /// Keeps at most one screen in panelMain. The previous screen is removed before the new one
-        /// is added, then the new one fills the panel and is remembered for the next swap.
+        /// Keeps at most one screen in panelMain. The previous screen is removed and disposed before
+        /// the new one is added, then the new one fills the panel and is remembered for the next swap.
         /// </summary>
         private void menuGoster(System.Windows.Forms.Control control)
         {
@@ -118,6 +118,7 @@ namespace EFatura
             else
             {
                 panelMain.Controls.Remove(eskidenYuklenenKontrol);
+                eskidenYuklenenKontrol.Dispose();
                 panelMain.Controls.Add(control);
             }
 
@@ -274,10 +275,9 @@ namespace EFatura
 
         private void navSistemTanimlamalari_LinkClicked(object sender, NavBarLinkEventArgs e)
         {
-            // Only the exact, case-sensitive role "ADMIN" or the user name "destekkullanici" may
-            // open this screen. Anyone else gets a message, and the screen already shown stays in
-            // place.
-            if (frmGiris.yetki == "ADMIN" || frmGiris.girisYapanKullaniciAdi == "destekkullanici")
+            // Only the exact, case-sensitive role "ADMIN" may open this screen. Anyone else gets a
+            // message, and the screen already shown stays in place.
+            if (frmGiris.yetki == "ADMIN")
             {
                 sistemTanimlamalari gf = new sistemTanimlamalari();
                 menuGoster(gf);
@@ -305,7 +305,7 @@ namespace EFatura
         private void navKullanicilar_LinkClicked(object sender, NavBarLinkEventArgs e)
         {
             // Same access rule as the system settings screen.
-            if (frmGiris.yetki == "ADMIN" || frmGiris.girisYapanKullaniciAdi == "destekkullanici")
+            if (frmGiris.yetki == "ADMIN")
             {
                 kullanicilar gf = new kullanicilar();
                 menuGoster(gf);

@@ -112,6 +112,7 @@ namespace EFatura
         {
             
                 this.clsTicariSistem.sqlCalistir("INSERT INTO ZZZ_LOGS (KULLANICIADI,MODULKODU,EVRAKSERI,EVRAKSIRA,ACIKLAMA) VALUES ('" + sqlMetni(girisYapanKullaniciAdi) + "','','','','firma bilgisi ust kısım')", false);
+                sirketKodu = cmbSirket.Text;
                 firmaBilgileriYukle();
             
         }
@@ -222,12 +223,11 @@ namespace EFatura
                 {
                     
                     epostaGonder();
-                    String sirketKodu = "";
 
                     sirketKodu = cmbSirket.Text;
                      frmAnaMenuDevex frm = new frmAnaMenuDevex();
-                     frm.ShowDialog();
                      Hide();
+                     frm.ShowDialog();
                 }
                 else
                 {
@@ -371,7 +371,7 @@ namespace EFatura
                  }
             }
             
-            if (!System.IO.File.Exists("Efatura.ini"))
+            if (!System.IO.File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) + "\\Efatura.ini"))
             {
                 frmKurulum frm = new frmKurulum();
                 frm.ShowDialog();
@@ -517,6 +517,7 @@ namespace EFatura
                 webRequest = (HttpWebRequest)WebRequest.Create("http://downloads.example/Downloads/Efatura2/EFatura.exe");
                 webResponse = (HttpWebResponse)webRequest.GetResponse();
                 onlineboy = webResponse.ContentLength;
+                webResponse.Close();
                 isConn = true;
                 webRequest = null;
                 webResponse = null;
@@ -565,6 +566,7 @@ namespace EFatura
                 }
                 webResponse = (HttpWebResponse)webRequest.GetResponse();
                 onlineboy = webResponse.ContentLength;
+                webResponse.Close();
                 isConn = true;
                 webRequest = null;
                 webResponse = null;

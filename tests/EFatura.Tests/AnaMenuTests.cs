@@ -22,6 +22,10 @@ namespace EFatura.Tests
             frmGiris giris = new frmGiris();
             Ortam.Alan<TextEdit>(giris, "txtKullaniciAdi").Text = "mbt";
             Ortam.Alan<TextEdit>(giris, "txtSifre").Text = "SERVICE_PASSWORD";
+            ComboBoxEdit sirket = Ortam.Alan<ComboBoxEdit>(giris, "cmbSirket");
+            sirket.Properties.Items.AddRange(new[] { "DEMO", "IST2" });
+            sirket.Text = "IST2";
+            frmGiris.sirketKodu = "DEMO";
             frmAnaMenuDevex acilan = null;
             System.Windows.Forms.Timer bekle = new System.Windows.Forms.Timer { Interval = 200 };
             bekle.Tick += (s, e) =>
@@ -33,6 +37,8 @@ namespace EFatura.Tests
             Ortam.Cagir(giris, "btnGiris_Click", giris, EventArgs.Empty);
             Assert.NotNull(acilan);
             Assert.Equal("mbt", frmGiris.girisYapanKullaniciAdi);
+            Assert.Equal("IST2", frmGiris.sirketKodu);
+            frmGiris.sirketKodu = "DEMO";
         }
 
         [Fact]
@@ -44,13 +50,15 @@ namespace EFatura.Tests
                 PanelControl panel = Ortam.Alan<PanelControl>(menu, "panelMain");
                 LinkLabel musteriler = (LinkLabel)menu.Controls.Find("navMusteriler", true)[0];
                 Ortam.Cagir(musteriler, "OnLinkClicked", new LinkLabelLinkClickedEventArgs(musteriler.Links[0]));
-                Assert.IsType<musteriler>(panel.Controls.Cast<Control>().Single());
+                Control onceki = panel.Controls.Cast<Control>().Single();
+                Assert.IsType<musteriler>(onceki);
 
                 LinkLabel sorgula = (LinkLabel)menu.Controls.Find("navGIBMusteriSorgula", true)[0];
                 Ortam.Cagir(sorgula, "OnLinkClicked", new LinkLabelLinkClickedEventArgs(sorgula.Links[0]));
                 Control ekran = panel.Controls.Cast<Control>().Single();
                 Assert.IsType<manuelGondermeSorgula>(ekran);
                 Assert.Equal(DockStyle.Fill, ekran.Dock);
+                Assert.True(onceki.IsDisposed);
                 menu.Hide();
             }
         }

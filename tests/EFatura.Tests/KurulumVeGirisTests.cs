@@ -89,6 +89,7 @@ namespace EFatura.Tests
             frmGiris giris = new frmGiris();
             Alan<TextEdit>(giris, "txtKullaniciAdi").Text = kullanici;
             Alan<TextEdit>(giris, "txtSifre").Text = sifre;
+            Alan<ComboBoxEdit>(giris, "cmbSirket").Text = frmGiris.sirketKodu;   // as the form's load sets it
             List<string> gelen = Calistir(() => Ortam.Cagir(giris, "btnGiris_Click", giris, EventArgs.Empty), menude);
             if (mesajlar != null) mesajlar.AddRange(gelen);
             return giris;
@@ -184,6 +185,16 @@ namespace EFatura.Tests
             Giris("ayse", "gizli2", menu => Ortam.Cagir(menu, "navSistemTanimlamalari_LinkClicked", null, new NavBarLinkEventArgs()), mesajlar);
             Assert.Equal("KULLANICI", frmGiris.yetki);
             Assert.Equal(new[] { "Yetkiniz Yok" }, mesajlar);
+
+            // the support user's name gives no rights of its own
+            db.Calistir("INSERT INTO ZZZ_EFATURA_KULLANICILARI (KULLANICIADI, SIFRE, YETKI, SIRKETKODU) VALUES ('destekkullanici', 'd1', 'KULLANICI', 'DEMO')");
+            mesajlar.Clear();
+            Giris("destekkullanici", "d1", menu =>
+            {
+                Ortam.Cagir(menu, "navSistemTanimlamalari_LinkClicked", null, new NavBarLinkEventArgs());
+                Ortam.Cagir(menu, "navKullanicilar_LinkClicked", null, new NavBarLinkEventArgs());
+            }, mesajlar);
+            Assert.Equal(new[] { "Yetkiniz Yok", "Yetkiniz Yok" }, mesajlar);
 
             Control ekran = null;
             Giris("yonetici", "gizli1", menu =>
