@@ -75,8 +75,7 @@ namespace EFatura
              
             sXML = sXML + "         </cac:PartyName>\n";
             sXML = sXML + "         <cac:PostalAddress>\n";
-            sXML = sXML + "         <cbc:BuildingName>" + XmlMetin(ustBilgi.GondericiAdres) + "\n";
-            sXML = sXML + "         </cbc:BuildingName>\n";
+            sXML = sXML + "         <cbc:BuildingName>" + XmlMetin(ustBilgi.GondericiAdres) + "</cbc:BuildingName>\n";
             sXML = sXML + "         <cbc:CitySubdivisionName>" + XmlMetin(ustBilgi.GondericiIlce) + "</cbc:CitySubdivisionName>\n";
             sXML = sXML + "         <cbc:CityName>" + XmlMetin(ustBilgi.GondericiSehir) + "</cbc:CityName>\n";
             sXML = sXML + "         <cac:Country>\n";

@@ -226,7 +226,7 @@ namespace EFatura
             string sayi = doubleSayi.ToString();
 
             string guncelMaliyet = "0";
-            guncelMaliyet = (Int16.Parse(sayi)).ToString();
+            guncelMaliyet = Math.Truncate(doubleSayi).ToString("0");
             return guncelMaliyet;
         }
 
@@ -246,9 +246,13 @@ namespace EFatura
 
                 conn.Close();
             }
-            catch (SqlException)
+            catch (SqlException xx)
             {
                 conn.Close();
+                if (mesajCiksinmi)
+                {
+                    MessageBox.Show(xx.Message.ToString(), "...:::Bilgi:::...", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                }
             }
         }
 
@@ -267,9 +271,13 @@ namespace EFatura
 
                 conn.Close();
             }
-            catch (SqlException)
+            catch (SqlException xx)
             {
                 conn.Close();
+                if (mesajCiksinmi)
+                {
+                    MessageBox.Show(xx.Message.ToString(), "...:::Bilgi:::...", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                }
             }
         }
 

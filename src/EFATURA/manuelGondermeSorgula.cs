@@ -152,8 +152,11 @@ namespace EFatura
         {  //Gridden seçilen müşteriyi getirip UBLTR göndermemizi sağlar
             int[] selectedRowHandles = gridView2.GetSelectedRows();
 
-            // Requires a selected grid row, because the first entry of the selection array is read
-            // without a length check.
+            // Nothing is sent while no grid row is selected.
+            if (selectedRowHandles.Length == 0)
+            {
+                return;
+            }
             int rowHandle = selectedRowHandles[0];
 
             string postaKutusu = gridView2.GetRowCellValue(rowHandle, gridView2.Columns[0]).ToString();

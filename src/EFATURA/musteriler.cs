@@ -127,7 +127,7 @@ namespace EFatura
                     if (dbIsEFaturaTipi == "1") isEFaturaTipi = "1";
                     else isEFaturaTipi = "2";
 
-                    if (isEFaturaTipi == "2") efaturaTipiAdi = "TICARI";
+                    if (isEFaturaTipi == "1") efaturaTipiAdi = "TICARI";
 
                     strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=" + isEFatura + ",EFATURATIPI='" + efaturaTipiAdi + "',POSTAKUTUSU='" + sqlMetin(returnString[1].ToString()) + "',VERGINUMARASI='" + sqlMetin(returnString[0].ToString()) + "',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
                     clsTicariSistem.sqlCalistir(strMusteriSQL, false);

@@ -80,7 +80,7 @@ namespace EFatura
             EFatura.clsTicariSistem.sistemParametreKaydet("GEPOSTA", txtEPostaAdresi.Text, frmGiris.sirketKodu);
             EFatura.clsTicariSistem.sistemParametreKaydet("GEPOSTAAD", txtGorunenAd.Text, frmGiris.sirketKodu);
             EFatura.clsTicariSistem.sistemParametreKaydet("GEPOSTASMTP", txtSMTP.Text, frmGiris.sirketKodu);
-            EFatura.clsTicariSistem.sistemParametreKaydet("GEPOSTASIFRE", txtEPostaSifre.Text, frmGiris.sirketKodu);
+            EFatura.clsTicariSistem.sistemParametreKaydet("GEPOSTASIFRE", EFatura.clsTicariSistem.Sifrele(txtEPostaSifre.Text), frmGiris.sirketKodu);
             if (chkSSL.Checked)
             {
                 EFatura.clsTicariSistem.sistemParametreKaydet("GEPOSTASSL", "1", frmGiris.sirketKodu);
@@ -175,7 +175,10 @@ namespace EFatura
             parametreGoster("GEPOSTA", txtEPostaAdresi);
             parametreGoster("GEPOSTAAD", txtGorunenAd);
             parametreGoster("GEPOSTASMTP", txtSMTP);
-            parametreGoster("GEPOSTASIFRE", txtEPostaSifre);
+            if (EFatura.clsTicariSistem.sistemParametreVarmi("GEPOSTASIFRE", frmGiris.sirketKodu))
+            {
+                txtEPostaSifre.Text = EFatura.clsTicariSistem.SifreCoz(EFatura.clsTicariSistem.sistemParametreOku("GEPOSTASIFRE", frmGiris.sirketKodu));
+            }
             parametreGoster("GEPOSTASSL", chkSSL, "1");
         }
 

@@ -156,6 +156,8 @@ namespace EFatura.Tests
             File.WriteAllText(ubl, "<Invoice xmlns=\"urn:oasis:names:specification:ubl:schema:xsd:Invoice-2\" xmlns:cbc=\"urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComponents-2\">"
                 + "<cbc:ProfileID>TEMELFATURA</cbc:ProfileID><cbc:ID>ABC2024000000777</cbc:ID><cbc:UUID>7d2f0c1e-0000-4000-8000-000000000777</cbc:UUID><cbc:IssueDate>2024-05-02</cbc:IssueDate></Invoice>");
             manuelGondermeSorgula ekran = Ac<manuelGondermeSorgula>("navManuel");
+            Ortam.Cagir(ekran, "btnUBLTRGonder_Click", null, EventArgs.Empty);
+            Assert.Equal("", mesaj);   // no row to send to yet
             Ortam.Alan<TextEdit>(ekran, "txtUnvan").Text = "ege";
             Ortam.Cagir(ekran, "btnUnvanSorgula_Click", null, EventArgs.Empty);
             SatirSec(ekran, "gridControl1", 1);
@@ -204,9 +206,9 @@ namespace EFatura.Tests
             Assert.Equal(new[] { "120.01.002", "120.02.001", "120.02.002" }, Tablo(ekran, "gridListe").Rows.Cast<DataRow>().Select(r => r["MUSTERIKODU"]));
 
             Ortam.Cagir(ekran, "btnGIBPortaldanSorgula_Click", null, EventArgs.Empty);
-            Assert.Equal("1|urn:mail:defaultpk@ege-gida.example|3334445556", Oku("SELECT EFATURA, POSTAKUTUSU, VERGINUMARASI FROM ZZZ_EFATURA_CARI_HESAPLAR WHERE MUSTERIKODU='120.01.002'"));
+            Assert.Equal("1|TEMEL|urn:mail:defaultpk@ege-gida.example|3334445556", Oku("SELECT EFATURA, EFATURATIPI, POSTAKUTUSU, VERGINUMARASI FROM ZZZ_EFATURA_CARI_HESAPLAR WHERE MUSTERIKODU='120.01.002'"));
             Assert.Equal("0|EARSIV|12345678901", Oku("SELECT EFATURA, EFATURATIPI, VERGINUMARASI FROM ZZZ_EFATURA_CARI_HESAPLAR WHERE MUSTERIKODU='120.02.002'"));
-            Assert.Equal("True", Oku("SELECT EFATURA FROM MUSTERI WHERE MUSTERIKODU='120.01.002'"));
+            Assert.Equal("True|2", Oku("SELECT EFATURA, EFATURATIPI FROM MUSTERI WHERE MUSTERIKODU='120.01.002'"));   // 2 lists as TEMEL
             Assert.Equal("False", Oku("SELECT EFATURA FROM MUSTERI WHERE MUSTERIKODU='120.02.002'"));
         }
 

@@ -7,8 +7,9 @@ namespace Microsoft.Office.Interop.Excel
 {
     /// <summary>
     /// These are embedded COM type stubs. The Guid and the DispId values must match the Excel type
-    /// library, or calls will reach the wrong member or fail. Members are bound by DispId, so a
-    /// stub may list only the members this program uses.
+    /// library, or calls will reach the wrong member or fail. Members of the dispatch interfaces
+    /// are bound by DispId, so a stub may list only the members this program uses; Workbooks is a
+    /// dual interface, called by vtable slot, so its gap stands for the members before Add.
     /// </summary>
     [DefaultMember("_Default")]
     [Guid("000208DB-0000-0000-C000-000000000046")]
@@ -16,6 +17,8 @@ namespace Microsoft.Office.Interop.Excel
     [TypeIdentifier]
     public interface Workbooks : IEnumerable
     {
+            void _VtblGap1_3();
+
             /// <summary>
             /// LCIDConversion(1) makes the runtime add a locale ID as the second unmanaged
             /// argument, after Template. Passing it by hand as well would shift the arguments.
