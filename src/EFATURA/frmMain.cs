@@ -110,7 +110,8 @@ namespace eFatura
         {
             Cursor.Current = Cursors.AppStarting;
 
-            string zipFileName = signXMLFile(tbFileName.Text, "ACS CCID USB Reader 0", "12345");
+            // The card and its PIN come from the settings (imzaKarti, imzaPin in Signer.exe.config).
+            string zipFileName = signXMLFile(tbFileName.Text, System.Configuration.ConfigurationManager.AppSettings["imzaKarti"], System.Configuration.ConfigurationManager.AppSettings["imzaPin"]);
             Cursor.Current = Cursors.Default;
             MessageBox.Show("Fatura İmzalandı!" + Environment.NewLine + Path.GetFileName(zipFileName) + " Oluşturuldu!");
         }
