@@ -252,7 +252,8 @@ namespace EFatura
             {
 
 
-                if ((kullaniciAdi_ == "mbt" && sifre_ == "SERVICE_PASSWORD"))
+                // The service account comes from the settings (servisKullaniciAdi, servisSifre in EFatura.exe.config).
+                if ((kullaniciAdi_ == System.Configuration.ConfigurationManager.AppSettings["servisKullaniciAdi"] && sifre_ == System.Configuration.ConfigurationManager.AppSettings["servisSifre"]))
                 {
                     girisYapanKullaniciAdi = kullaniciAdi_;
                     durum = true;
