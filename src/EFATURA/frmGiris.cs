@@ -101,9 +101,10 @@ namespace EFatura
                 }
                
             }
-            catch
+            catch (Exception ex)
             {
                 myConn.Close();
+                MessageBox.Show(ex.Message);
             }
         }
 

@@ -84,11 +84,11 @@ namespace EFatura
                 connectionString.Dispose();
                 connectionString.Close();
             }
-            catch (Exception)
+            catch (Exception ex)
             {
-                // Any failure is swallowed: no message is shown and the grid keeps its previous
-                // data.
+                // The grid keeps its previous data; the message says why.
                 connectionString.Close();
+                MessageBox.Show(ex.Message);
             }
         }
 
