@@ -31,7 +31,13 @@ namespace EFatura.Tests
             bekle.Tick += (s, e) =>
             {
                 acilan = Application.OpenForms.OfType<frmAnaMenuDevex>().FirstOrDefault();
-                if (acilan != null) { bekle.Stop(); acilan.Close(); }
+                if (acilan != null)
+                {
+                    bekle.Stop();
+                    // closed without its Application.Exit, whose quit would end a later test's dialog at once
+                    acilan.FormClosed -= (FormClosedEventHandler)Delegate.CreateDelegate(typeof(FormClosedEventHandler), acilan, "frmAnaMenuDevex_FormClosed");
+                    acilan.Close();
+                }
             };
             bekle.Start();
             Ortam.Cagir(giris, "btnGiris_Click", giris, EventArgs.Empty);
