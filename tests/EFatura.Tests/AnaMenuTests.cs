@@ -34,9 +34,7 @@ namespace EFatura.Tests
                 if (acilan != null)
                 {
                     bekle.Stop();
-                    // closed without its Application.Exit, whose quit would end a later test's dialog at once
-                    acilan.FormClosed -= (FormClosedEventHandler)Delegate.CreateDelegate(typeof(FormClosedEventHandler), acilan, "frmAnaMenuDevex_FormClosed");
-                    acilan.Close();
+                    Ortam.MenuyuKapat(acilan);
                 }
             };
             bekle.Start();

@@ -72,9 +72,7 @@ namespace EFatura.Tests
                 {
                     menuler.Stop();
                     menude(menu);
-                    // closed without its Application.Exit, whose quit would end the next test's dialog at once
-                    menu.FormClosed -= (FormClosedEventHandler)Delegate.CreateDelegate(typeof(FormClosedEventHandler), menu, "frmAnaMenuDevex_FormClosed");
-                    menu.Close();
+                    Ortam.MenuyuKapat(menu);
                 }
             };
             kutular.Start();

@@ -34,6 +34,15 @@ namespace EFatura.Tests
         }
 
         /// <summary>
+        /// Closes the main menu without its Application.Exit, whose quit would end a later test's dialog at once.
+        /// </summary>
+        public static void MenuyuKapat(frmAnaMenuDevex menu)
+        {
+            menu.FormClosed -= (System.Windows.Forms.FormClosedEventHandler)Delegate.CreateDelegate(typeof(System.Windows.Forms.FormClosedEventHandler), menu, "frmAnaMenuDevex_FormClosed");
+            menu.Close();
+        }
+
+        /// <summary>
         /// The portal stand-in in its own process, as when the program runs, over a copy of its sample
         /// data in klasor, on a free loopback port; returned once it answers there.
         /// </summary>
