@@ -124,7 +124,6 @@ Public Class Form1
         KOMUT = ORJİNAL_PATH & "\Dsoftw " & ORJİNAL_PATH & "\onln16ft 16" & RANDEVU & DOSYAADI _
             & "FE000099990000000099999999SFTR" & RANDEVU & DOSYAADI & ".txt 0000000000000000" _
             & " ZZZZZZZZZZZZZZZZ " & DOSYAYOLU
-        Shell(KOMUT, AppWinStyle.NormalFocus)
 
 
         If MEVCUTLARIDEGISTIR.Checked = True Then
@@ -132,6 +131,8 @@ Public Class Form1
                & "FD000099990000000099999999SFTR" & RANDEVU & DOSYAADI & ".txt 0000000000000000" _
                & " ZZZZZZZZZZZZZZZZ " & DOSYAYOLU
         End If
+        ' Waits for the importer, which reads the file deleted below.
+        Shell(KOMUT, AppWinStyle.NormalFocus, True)
 
         'FTR21999.TXT DOYASINI SİL
 
@@ -156,12 +157,17 @@ Public Class Form1
 
         Dim sorgu1 As OleDbCommand
 
-        Dim baglan1 As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=EFATURA.mdb")
+        Dim baglan1 As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\EFATURA\EFATURA.mdb")
 
 
         sorgu1 = New OleDbCommand
         baglan1.Open()
         sorgu1.Connection = baglan1
+        ' A save stopped by a check below leaves its rows; saving again starts from empty tables.
+        sorgu1.CommandText = "DELETE FROM DSOFT_SFATURAB"
+        sorgu1.ExecuteNonQuery()
+        sorgu1.CommandText = "DELETE FROM DSOFT_SFATURAH"
+        sorgu1.ExecuteNonQuery()
 
 
         veriyek = ""
@@ -505,7 +511,7 @@ Public Class Form1
             End If
 
 ' Every path meets here. A failing length check ends the whole save, and rows already written stay
-' in the staging tables.
+' in the staging tables until the next save empties them.
 satırsat:
             ISLEM1.Text = verifisno
             ISLEM2.Text = veri2kod
@@ -515,26 +521,31 @@ satırsat:
 
             If veri2br.Length > 19 Then
                 MsgBox(verifisno & "  " & veri2kod & "  " & "işlem yapılamadı.Tutar uzunluğu hatalı")
+                baglan1.Close()
                 Exit Sub
             End If
 
             If veri2birfiyat.Length > 19 Then
                 MsgBox(verifisno & "  " & veri2kod & "  " & "işlem yapılamadı.Fiyat uzunluğu hatalı")
+                baglan1.Close()
                 Exit Sub
             End If
 
             If veri2isk1oran.Length > 4 Then
                 MsgBox(verifisno & "  " & veri2kod & "  " & "işlem yapılamadı.Kdv uzunluğu hatalı")
+                baglan1.Close()
                 Exit Sub
             End If
 
             If veri2hacim.Length > 2 Then
                 MsgBox(verifisno & "  " & veri2kod & "  " & "işlem yapılamadı.Birim uzunluğu hatalı")
+                baglan1.Close()
                 Exit Sub
             End If
 
             If veri2tutar.Length > 13 Then
                 MsgBox(verifisno & "  " & veri2kod & "  " & "işlem yapılamadı.Miktar uzunluğu hatalı")
+                baglan1.Close()
                 Exit Sub
             End If
 

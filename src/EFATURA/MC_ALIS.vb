@@ -17,11 +17,9 @@ Public Class MC_ALIS
     End Sub
     Private Sub OKU_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKU.Click
         'HAFIZAYI TEMİZLE
-        Dim baglanti As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=EFATURA.mdb")
+        Dim baglanti As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\EFATURA\EFATURA.mdb")
         Dim komut As New OleDbCommand
-        ' EFATURA.mdb is resolved against the working directory, while DONUSTUR opens
-        ' C:\EFATURA\EFATURA.mdb. They are the same file only when the program runs from
-        ' C:\EFATURA.
+        ' The staging database KAYDET fills and DONUSTUR opens.
         baglanti.Open()
         komut.Connection = baglanti
         ' Empties the previous run's import tables so KAYDET starts from nothing.
@@ -105,11 +103,16 @@ Public Class MC_ALIS
     End Sub
     Private Sub KAYDET_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KAYDET.Click
 
-        ' Same relative database path as in OKU_Click.
-        Dim baglanti As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=EFATURA.mdb")
+        ' Same database as in OKU_Click.
+        Dim baglanti As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\EFATURA\EFATURA.mdb")
         Dim komut As New OleDbCommand
         baglanti.Open()
         komut.Connection = baglanti
+        ' A save stopped by a check below leaves its rows; saving again starts from empty tables.
+        komut.CommandText = "DELETE FROM DSOFT_SFATURAB"
+        komut.ExecuteNonQuery()
+        komut.CommandText = "DELETE FROM DSOFT_SFATURAH"
+        komut.ExecuteNonQuery()
 
         '/////////////// FATURA BAŞLIK KAYIT ///////////////
         Dim DS_2 As String
@@ -271,6 +274,7 @@ devam111:
                 If DS12 >= 10000 And DS12 < 100000 Then
                     DS12 = "   " & DS12
                 End If
+                DS12 = DS12.Replace(".", "")
 
                 DS13 = liste2.Item(12, S).Value 'BİRİM TUTAR
                 ' The source price uses a dot. It is swapped to a comma so the conversion below
@@ -293,7 +297,7 @@ devam111:
                     DS13 = "         " & DS13
                 End If
                 If DS13 >= 1000 And DS13 < 10000 Then
-                    DS13 = "       " & DS13
+                    DS13 = "        " & DS13
                 End If
                 If DS13 >= 10000 And DS13 < 100000 Then
                     DS13 = "       " & DS13
@@ -322,7 +326,7 @@ devam111:
                     dipToplam = "             " & dipToplam
                 End If
                 If dipToplam >= 1000 And dipToplam < 10000 Then
-                    dipToplam = "          " & dipToplam
+                    dipToplam = "           " & dipToplam
                 End If
                 If dipToplam >= 10000 And dipToplam < 100000 Then
                     dipToplam = "          " & dipToplam
@@ -352,26 +356,31 @@ devam111:
                 ISLEM3.Text = dipToplam.Length
                 ISLEM4.Text = dipToplam
                 ' Any over-long field ends the whole save. Header rows and earlier lines already
-                ' inserted stay in the tables, and KAYDET stays enabled. A negative total inserts
-                ' nothing for that line, and the loop continues.
+                ' inserted stay in the tables until the next save, and KAYDET stays enabled. A
+                ' negative total inserts nothing for that line, and the loop continues.
                 If dipToplam.Length > 19 Then
                     MsgBox(DS8 & "  " & DS11 & "  işlem yapılamadı.Tutar uzunluğu hatalı")
+                    baglanti.Close()
                     Exit Sub
 
                 ElseIf DS13.Length > 19 Then
                     MsgBox(DS8 & "  " & DS11 & "-" & DS13 & "  işlem yapılamadı.Fiyat uzunluğu hatalı(" & DS13.Length & ")")
+                    baglanti.Close()
                     Exit Sub
 
                 ElseIf DS14.Length > 4 Then
                     MsgBox(DS8 & "  " & DS11 & "  işlem yapılamadı.Kdv uzunluğu hatalı")
+                    baglanti.Close()
                     Exit Sub
 
                 ElseIf DS9.Length > 2 Then
                     MsgBox(DS8 & "  " & DS11 & "  işlem yapılamadı.Birim uzunluğu hatalı")
+                    baglanti.Close()
                     Exit Sub
 
                 ElseIf DS12.Length > 13 Then
                     MsgBox(DS8 & "  " & DS11 & "  işlem yapılamadı.Miktar uzunluğu hatalı")
+                    baglanti.Close()
                     Exit Sub
 
                 ElseIf dipToplam < 0 Then
@@ -406,7 +415,7 @@ devam1112:
         '--------------------- ALIŞ EFATURA ------------------------
     End Sub
     Private Sub DONUSTUR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DONUSTUR.Click
-        ' Opens the database by absolute path, unlike the relative path used by OKU and KAYDET.
+        ' Opens the database that OKU and KAYDET use.
         Process.Start("MSACCESS.EXE", "C:\EFATURA\EFATURA.mdb")
         DONUSTUR.Enabled = False
         DONUSTUR.BackColor = Color.Gray
@@ -430,14 +439,14 @@ devam1112:
 
         ' Embeds the same two codes that name the moved file.
         DOSYA = DS & "\Dsoftw " & DS & "\onln16ft 16" & SUBEKODU1 & SUBEKODU2 & "FE00009999000000009999999" & "9" & "AFTR" & SUBEKODU1 & SUBEKODU2 & ".txt 0000000000000000 ZZZZZZZZZZZZZZZZ " & FILESDATE
-        ' Shell starts the program and returns without waiting for it to exit.
-        Shell(DOSYA, AppWinStyle.NormalFocus)
 
         '--------
         If MEVCUTLARIDEGISTIR.Checked = True Then
             DOSYA = DS & "\Dsoftw " & DS & "\onln16ft 16" & SUBEKODU1 & SUBEKODU2 & "FD00009999000000009999999" & "9" & "AFTR" & SUBEKODU1 & SUBEKODU2 & ".txt 0000000000000000 ZZZZZZZZZZZZZZZZ " & FILESDATE
 
         End If
+        ' Shell waits for the program to exit: it reads the file deleted below.
+        Shell(DOSYA, AppWinStyle.NormalFocus, True)
         My.Computer.FileSystem.DeleteFile(DS & "\DATATS" & SUBEKODU1 & "\FTR" & SUBEKODU1 & SUBEKODU2 & ".TXT")
 
         '--------------------- ALIŞ EFATURA ------------------------

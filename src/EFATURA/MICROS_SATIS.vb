@@ -123,10 +123,14 @@ Public Class MICROS_SATIS
         Dim cmd As OleDb.OleDbCommand
         cn = New OleDb.OleDbConnection
         cmd = New OleDb.OleDbCommand
-        ' This relative path resolves against the process working directory, not C:\EFATURA.
-        cn.ConnectionString = ("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=EFATURA_SATIS.mdb")
+        cn.ConnectionString = ("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\EFATURA\EFATURA_SATIS.mdb")
         cn.Open()
         cmd.Connection = cn
+        ' A save stopped by a check below leaves its rows; saving again starts from empty tables.
+        cmd.CommandText = "DELETE FROM DSOFT_SFATURAB"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "DELETE FROM DSOFT_SFATURAH"
+        cmd.ExecuteNonQuery()
         ' These are the last row indexes and need the counts filled in by OKU. With zero rows the
         ' bound is -1 and the loop does not run.
         Dim SatirSayisi As Integer = BelgeSayısı.Text - 1
@@ -233,6 +237,7 @@ Public Class MICROS_SATIS
             If det14 >= 100 And det14 < 1000 Then det14 = "     " & det14
             If det14 >= 1000 And det14 < 10000 Then det14 = "    " & det14
             If det14 >= 10000 And det14 < 100000 Then det14 = "   " & det14
+            det14 = det14.Replace(".", "")
 
             det9 = liste2.Item(16, Satirno).Value
             ' The input is assumed to use a comma decimal separator. Under that culture N6 gives
@@ -250,7 +255,7 @@ Public Class MICROS_SATIS
             If det9 >= 1 And det9 < 10 Then det9 = "           " & det9
             If det9 >= 10 And det9 < 100 Then det9 = "          " & det9
             If det9 >= 100 And det9 < 1000 Then det9 = "         " & det9
-            If det9 >= 1000 And det9 < 10000 Then det9 = "       " & det9
+            If det9 >= 1000 And det9 < 10000 Then det9 = "        " & det9
             If det9 >= 10000 And det9 < 100000 Then det9 = "       " & det9
 
             det9 = det9.Replace(".", "")
@@ -266,7 +271,7 @@ Public Class MICROS_SATIS
             If Tutar >= 1 And Tutar < 10 Then Tutar = "               " & Tutar
             If Tutar >= 10 And Tutar < 100 Then Tutar = "              " & Tutar
             If Tutar >= 100 And Tutar < 1000 Then Tutar = "             " & Tutar
-            If Tutar >= 1000 And Tutar < 10000 Then Tutar = "          " & Tutar
+            If Tutar >= 1000 And Tutar < 10000 Then Tutar = "           " & Tutar
             If Tutar >= 10000 And Tutar < 100000 Then Tutar = "          " & Tutar
             det8 = liste2.Item(3, Satirno).Value
             ' Example: a rate of 18 becomes "18.0", which is 4 characters and passes the check at
@@ -293,26 +298,31 @@ Public Class MICROS_SATIS
             ISLEM3.Text = Tutar.Length
             ISLEM4.Text = Tutar
 
-            ' Exit Sub ends the whole run. Lines already inserted stay in DSOFT_SFATURAH, and
-            ' KAYDET stays enabled.
+            ' Exit Sub ends the whole run. Lines already inserted stay in DSOFT_SFATURAH until the
+            ' next save, and KAYDET stays enabled.
             If Tutar.Length > 19 Then
                 MsgBox(Faturano & "  " & det11 & "  işlem yapılamadı.Tutar uzunluğu hatalı")
+                cn.Close()
                 Exit Sub
             End If
             If det9.Length > 19 Then
                 MsgBox(Faturano & "  " & det11 & "-" & det9 & "  işlem yapılamadı.Fiyat uzunluğu hatalı(" & det9.Length & ")")
+                cn.Close()
                 Exit Sub
             End If
             If det8.Length > 4 Then
                 MsgBox(Faturano & "  " & det11 & "  işlem yapılamadı.Kdv uzunluğu hatalı")
+                cn.Close()
                 Exit Sub
             End If
             If det13.Length > 2 Then
                 MsgBox(Faturano & "  " & det11 & "  işlem yapılamadı.Birim uzunluğu hatalı")
+                cn.Close()
                 Exit Sub
             End If
             If det14.Length > 13 Then
                 MsgBox(Faturano & "  " & det11 & "  işlem yapılamadı.Miktar uzunluğu hatalı")
+                cn.Close()
                 Exit Sub
             End If
             ' Lines with a negative amount are not written.
@@ -350,12 +360,14 @@ Public Class MICROS_SATIS
         My.Computer.FileSystem.MoveFile("C:\EFATURA\FATURA.TXT", DSOFT_YOLU & "\DATATS" & DSOFT_YIL & "\FTR" & DSOFT_YIL & DSOFT_ALTDIZIN & ".TXT")
 
         Yol = DSOFT_YOLU & "\Dsoftw " & DSOFT_YOLU & "\onln16ft 16" & DSOFT_YIL & DSOFT_ALTDIZIN & "FE000099990000000099999999SFTR" & DSOFT_YIL & DSOFT_ALTDIZIN & ".txt 0000000000000000 ZZZZZZZZZZZZZZZZ " & dizin
-        Shell(Yol, AppWinStyle.NormalFocus)
+
 
 
         If MEVCUTLARIDEGISTIR.Checked = True Then
             Yol = DSOFT_YOLU & "\Dsoftw " & DSOFT_YOLU & "\onln16ft 16" & DSOFT_YIL & DSOFT_ALTDIZIN & "FD000099990000000099999999SFTR" & DSOFT_YIL & DSOFT_ALTDIZIN & ".txt 0000000000000000 ZZZZZZZZZZZZZZZZ " & dizin
         End If
+        ' Waits for the importer, which reads the file deleted below.
+        Shell(Yol, AppWinStyle.NormalFocus, True)
         My.Computer.FileSystem.DeleteFile(DSOFT_YOLU & "\DATATS" & DSOFT_YIL & "\FTR" & DSOFT_YIL & DSOFT_ALTDIZIN & ".TXT")
 
         MsgBox(" Aktarım Tamamlandı.", MsgBoxStyle.Information, "Datasoft'a Aktar")

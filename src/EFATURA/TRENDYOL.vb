@@ -16,9 +16,9 @@ Public Class TRENDYOL
         Else
         End If
 
-        ' Hour and minute are not zero-padded, e.g. 9:30 adds "930".
-        B_FATURANO.Text = "TRD" & String.Format("{0:00}", Now.Day) & String.Format("{0:00}", Now.Month) & Now.Hour & Now.Minute & "-"
-        H_FATURANO.Text = "TRD" & String.Format("{0:00}", Now.Day) & String.Format("{0:00}", Now.Month) & Now.Hour & Now.Minute & "-"
+        ' Hour and minute are zero-padded, e.g. 9:30 adds "0930".
+        B_FATURANO.Text = "TRD" & String.Format("{0:00}", Now.Day) & String.Format("{0:00}", Now.Month) & String.Format("{0:00}", Now.Hour) & String.Format("{0:00}", Now.Minute) & "-"
+        H_FATURANO.Text = "TRD" & String.Format("{0:00}", Now.Day) & String.Format("{0:00}", Now.Month) & String.Format("{0:00}", Now.Hour) & String.Format("{0:00}", Now.Minute) & "-"
         B_TARIH.Text = Now.Date
 
     End Sub
@@ -93,11 +93,16 @@ Public Class TRENDYOL
     Private Sub KAYDET_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KAYDET.Click
 
 
-        Dim Con As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=EFATURA.mdb")
+        Dim Con As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\EFATURA\EFATURA.mdb")
         Dim kmt As New OleDbCommand
 
         Con.Open()
         kmt.Connection = Con
+        ' A save stopped by a check below leaves its rows; saving again starts from empty tables.
+        kmt.CommandText = "DELETE FROM DSOFT_SFATURAB"
+        kmt.ExecuteNonQuery()
+        kmt.CommandText = "DELETE FROM DSOFT_SFATURAH"
+        kmt.ExecuteNonQuery()
 
         Dim ALTISKIONTIPI, ALTISKITUTARI, BILGI1, BILGI2, AYY, GUNN, ADI1, ADI2, ADI3, ADI4, BRUT, ISK1, ISK2, ISK4, EXACIKLAMA1, EXACIKLAMA2 As String
         Dim aciklama As String
@@ -113,7 +118,7 @@ Public Class TRENDYOL
         ' Integer.
         For i As Integer = 0 To BelgeSayısı.Text - 1
             ' The invoice number is the base text plus the two-digit row index, e.g. base
-            ' "TRD0510930-" and row 3 give "TRD0510930-03". Header row i and line row i come from
+            ' "TRD05100930-" and row 3 give "TRD05100930-03". Header row i and line row i come from
             ' the same spreadsheet row, so both loops must keep the same order.
             BELGENO = liste.Item(0, i).Value.ToString & String.Format("{0:00}", i)
 
@@ -125,7 +130,7 @@ Public Class TRENDYOL
                 ' month.
                 GTAYY = Mid(TARIH, 4, 2)
                 GTGUNN = Mid(TARIH, 1, 2)
-                ' Written as the Cari Kodu, using the unpadded index, e.g. "TRD0510930-3".
+                ' Written as the Cari Kodu, using the unpadded index, e.g. "TRD05100930-3".
                 BELGENO2 = liste.Item(0, i).Value.ToString & i
                 ADISOYADI = liste.Item(3, i).Value
                 ADISOYADI = Mid(ADISOYADI, 1, 30)
@@ -199,6 +204,7 @@ Public Class TRENDYOL
                 If MIKTAR >= 100 And MIKTAR < 1000 Then MIKTAR = "     " & MIKTAR
                 If MIKTAR >= 1000 And MIKTAR < 10000 Then MIKTAR = "    " & MIKTAR
                 If MIKTAR >= 10000 And MIKTAR < 100000 Then MIKTAR = "   " & MIKTAR
+                MIKTAR = MIKTAR.Replace(".", "")
 
                 FIYAT = liste2.Item(4, i).Value
                 ' The point becomes a comma so the text converts as a decimal under a culture that
@@ -215,7 +221,7 @@ Public Class TRENDYOL
                 If FIYAT >= 1 And FIYAT < 10 Then FIYAT = "           " & FIYAT
                 If FIYAT >= 10 And FIYAT < 100 Then FIYAT = "          " & FIYAT
                 If FIYAT >= 100 And FIYAT < 1000 Then FIYAT = "         " & FIYAT
-                If FIYAT >= 1000 And FIYAT < 10000 Then FIYAT = "       " & FIYAT
+                If FIYAT >= 1000 And FIYAT < 10000 Then FIYAT = "        " & FIYAT
                 If FIYAT >= 10000 And FIYAT < 100000 Then FIYAT = "       " & FIYAT
                 ' With '.' grouping and ',' decimals, "1.000,000000" turns into "1000.000000";
                 ' FIYAT leaves with a point decimal and no grouping.
@@ -231,7 +237,7 @@ Public Class TRENDYOL
                 If TUTAR >= 1 And TUTAR < 10 Then TUTAR = "               " & TUTAR
                 If TUTAR >= 10 And TUTAR < 100 Then TUTAR = "              " & TUTAR
                 If TUTAR >= 100 And TUTAR < 1000 Then TUTAR = "             " & TUTAR
-                If TUTAR >= 1000 And TUTAR < 10000 Then TUTAR = "          " & TUTAR
+                If TUTAR >= 1000 And TUTAR < 10000 Then TUTAR = "           " & TUTAR
                 If TUTAR >= 10000 And TUTAR < 100000 Then TUTAR = "          " & TUTAR
 
                 KDVORANI = liste2.Item(6, i).Value
@@ -255,25 +261,30 @@ Public Class TRENDYOL
 
 
                 ' Any length check failing ends the whole save, and rows already inserted stay in
-                ' the staging tables.
+                ' the staging tables until the next save.
                 If TUTAR.Length > 19 Then
                     MsgBox(BELGENO & "  " & STOKKODU & "  " & "işlem yapılamadı.Tutar uzunluğu hatalı")
+                    Con.Close()
                     Exit Sub
                 End If
                 If FIYAT.Length > 19 Then
                     MsgBox(BELGENO & "  " & STOKKODU & "-" & FIYAT & "  " & "işlem yapılamadı.Fiyat uzunluğu hatalı" & "(" & FIYAT.Length & ")")
+                    Con.Close()
                     Exit Sub
                 End If
                 If KDVORANI.Length > 4 Then
                     MsgBox(BELGENO & "  " & STOKKODU & "  " & "işlem yapılamadı.Kdv uzunluğu hatalı")
+                    Con.Close()
                     Exit Sub
                 End If
                 If BIRIM1.Length > 2 Then
                     MsgBox(BELGENO & "  " & STOKKODU & "  " & "işlem yapılamadı.Birim uzunluğu hatalı")
+                    Con.Close()
                     Exit Sub
                 End If
                 If MIKTAR.Length > 13 Then
                     MsgBox(BELGENO & "  " & STOKKODU & "  " & "işlem yapılamadı.Miktar uzunluğu hatalı")
+                    Con.Close()
                     Exit Sub
                 End If
 
@@ -316,11 +327,11 @@ Public Class TRENDYOL
         ' the target already exists.
         My.Computer.FileSystem.MoveFile("C:\EFATURA\FATURA.TXT", dsoftpath & "\DATATS" & donem & "\FTR" & donem & firmano & ".TXT")
         strShellCommand1 = dsoftpath & "\Dsoftw " & dsoftpath & "\" & "onln16ft 16" & donem & firmano & "SE000099990000000099999999SFTR" & donem & firmano & ".txt 0000000000000000 ZZZZZZZZZZZZZZZZ " & path
-        ' Wait is False, so Shell returns without waiting for the import to finish.
-        Shell(strShellCommand1, AppWinStyle.NormalFocus, False)
         If MEVCUTLARIDEGISTIR.Checked = True Then
             strShellCommand1 = dsoftpath & "\Dsoftw " & dsoftpath & "\" & "onln16ft 16" & donem & firmano & "SD000099990000000099999999SFTR" & donem & firmano & ".txt 0000000000000000 ZZZZZZZZZZZZZZZZ " & path
         End If
+        ' Wait is True: the import reads the file deleted below.
+        Shell(strShellCommand1, AppWinStyle.NormalFocus, True)
 
         My.Computer.FileSystem.DeleteFile(dsoftpath & "\DATATS" & donem & "\FTR" & donem & firmano & ".TXT")
 

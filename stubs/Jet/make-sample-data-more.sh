@@ -102,8 +102,6 @@ EOF
 mcs -nologo -out:"$tmp/sample.exe" -r:System.Data -r:/usr/lib/mono/4.5/Mono.Data.Sqlite.dll -r:"$bin/NPOI.Core.dll" "$tmp/sample.cs" "$here/sample-files.cs"
 MONO_PATH="$bin" mono "$tmp/sample.exe"
 rm -rf "$tmp"
-# The relative EFATURA_SATIS.mdb of MICROS_SATIS's KAYDET is C:\EFATURA\EFATURA_SATIS.mdb from C:\EFATURA.
-ln -s 'C:\EFATURA\EFATURA_SATIS.mdb' EFATURA_SATIS.mdb
 # Mono's Shell checks the literal file, then runs the path with slashes: both lead to the importer.
 for d in Z: z: C:; do
   mkdir -p $d/DSOFT70

@@ -60,8 +60,6 @@ EOF
 mcs -nologo -out:"$tmp/sample.exe" -r:System.Data -r:/usr/lib/mono/4.5/Mono.Data.Sqlite.dll -r:"$bin/NPOI.Core.dll" "$tmp/sample.cs" "$here/sample-files.cs"
 MONO_PATH="$bin" mono "$tmp/sample.exe"
 rm -rf "$tmp"
-# The relative EFATURA.mdb of KAYDET is C:\EFATURA\EFATURA.mdb when the tools run from C:\EFATURA.
-ln -s 'C:\EFATURA\EFATURA.mdb' EFATURA.mdb
 # The export of the manual Access step (DÖNÜŞTÜR) that AKTAR hands to the importer.
 printf 'PEP0001 ...\r\nPEP0002 ...\r\nPEP0003 ...\r\n' > 'C:\EFATURA\FATURA.TXT'
 # Mono's Shell checks that the file "C:\BILGI\DSOFT70\Dsoftw" exists, then runs it as the relative

@@ -161,14 +161,18 @@ Public Class JetForm1Tests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub AktarMovesTheExportAndStartsTheImporter()
+    ' The importer reads the moved file before it is deleted; "replace existing" runs its FD command.
+    <Theory>
+    <InlineData(False, "FE")>
+    <InlineData(True, "FD")>
+    Public Sub AktarMovesTheExportAndStartsTheImporter(replace As Boolean, command As String)
         Using data As New SampleFolder()
             Dim form As New Global.EFATURA.Form1()
             form.Show()
+            form.MEVCUTLARIDEGISTIR.Checked = replace
             Press(form, "AKTAR")
             Assert.False(File.Exists("C:\EFATURA\FATURA.TXT"))
-            Assert.Contains("Dsoftw C:\BILGI\DSOFT70\onln16ft 1621999FE000099990000000099999999SFTR21999.txt 0000000000000000 ZZZZZZZZZZZZZZZZ C:\BILGI\DSOFT70\DATATS21", Logged())
+            Assert.Contains("Dsoftw C:\BILGI\DSOFT70\onln16ft 1621999" & command & "000099990000000099999999SFTR21999.txt 0000000000000000 ZZZZZZZZZZZZZZZZ C:\BILGI\DSOFT70\DATATS21 (3 lines read)", Logged())
             Assert.Equal({" Aktarım Tamamlandı."}, data.Messages)
             form.Close()
         End Using

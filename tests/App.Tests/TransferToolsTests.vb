@@ -33,19 +33,40 @@ Public Class TransferToolsTests
         End Using
     End Sub
 
+    ' Four-digit quantities, prices and totals keep their field widths.
     <Fact>
     Public Sub McKaydetStagesHeadersAndLinesWithoutTheNegativeOne()
         Using data As New SampleFolder()
-            Ran(Of Global.EFATURA.MC_ALIS)("OKU", "KAYDET").Close()
+            Dim form = Ran(Of Global.EFATURA.MC_ALIS)("OKU")
+            form.liste2.Item(13, 0).Value = 1200
+            form.liste2.Item(12, 0).Value = "2.50"
+            form.liste2.Item(12, 1).Value = "1250.75"
+            JetForm1Tests.Press(form, "KAYDET")
+            form.Close()
             Assert.Equal({"Stok kodu MC programında yazılmayan ürün bulundu.Kodu tanımlayıp tekrar aktarmanızı öneririz.STOK=DOMATES",
                           "Kayıt işlemi yapıldı."}, data.Messages.Skip(2))
             Assert.Equal({"MCA2021000101|02|24|320 01 005|ANADOLU GIDA SANAYİ VE TİCARET|.|.|ANADOLU GIDA SANAYİ VE TİCARET|12345678901|G|0|0",
                           "MCA2021000102|03|05|320 01 007|DENİZ ZİRAAT|.|.|DENİZ ZİRAAT||G|0|0"},
                          data.Rows(Staging, "SELECT [Belge No],Ay,Gün,[Cari Kodu],Ünvan1,Ünvan2,Ünvan3,Ünvan4,TcKimlik,HukukiYapı,Toplam,Yekün FROM DSOFT_SFATURAB"))
-            Assert.Equal({"MCA2021000101|15300001|AYÇİÇEK YAĞI 5 LT|AD|       2,0000|          50.000000|             100,00|18.0|0,00|0,00|0,00",
-                          "MCA2021000101|15300002|UN  TİP 1  |KG|       2,0000|          12.500000|              25,00|8.0|0,00|0,00|0,00",
+            Assert.Equal({"MCA2021000101|15300001|AYÇİÇEK YAĞI 5 LT|AD|    1200,0000|           2.500000|           3.000,00|18.0|0,00|0,00|0,00",
+                          "MCA2021000101|15300002|UN  TİP 1  |KG|       2,0000|        1250.750000|           2.501,50|8.0|0,00|0,00|0,00",
                           "MCA2021000102|KODSUZ|DOMATES|KG|       2,5000|           8.000000|              20,00|8.0|0,00|0,00|0,00"},
                          data.Rows(Staging, "SELECT * FROM DSOFT_SFATURAH"))
+        End Using
+    End Sub
+
+    ' A save stopped by a field check (rate 0.5) and pressed again stages its rows once.
+    <Fact>
+    Public Sub McKaydetAgainAfterAStoppedSaveStagesEachRowOnce()
+        Using data As New SampleFolder()
+            Dim form = Ran(Of Global.EFATURA.MC_ALIS)("OKU")
+            form.liste2.Item(3, 1).Value = "0.5"
+            JetForm1Tests.Press(form, "KAYDET")
+            JetForm1Tests.Press(form, "KAYDET")
+            form.Close()
+            Assert.Equal(Enumerable.Repeat("MCA2021000101  15300002  işlem yapılamadı.Kdv uzunluğu hatalı", 2), data.Messages.Skip(2))
+            Assert.Equal({"MCA2021000101", "MCA2021000102"}, data.Rows(Staging, "SELECT [Belge No] FROM DSOFT_SFATURAB"))
+            Assert.Equal({"15300001"}, data.Rows(Staging, "SELECT StokKodu FROM DSOFT_SFATURAH"))
         End Using
     End Sub
 
@@ -57,12 +78,17 @@ Public Class TransferToolsTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub McAktarMovesTheExportToZAndStartsThePurchaseImport()
+    <Theory>
+    <InlineData(False, "FE")>
+    <InlineData(True, "FD")>
+    Public Sub McAktarMovesTheExportToZAndStartsThePurchaseImport(replace As Boolean, command As String)
         Using data As New SampleFolder()
-            Ran(Of Global.EFATURA.MC_ALIS)("AKTAR").Close()
+            Dim form = Ran(Of Global.EFATURA.MC_ALIS)()
+            form.MEVCUTLARIDEGISTIR.Checked = replace
+            JetForm1Tests.Press(form, "AKTAR")
+            form.Close()
             Assert.False(File.Exists("C:\EFATURA\FATURA.TXT"))
-            Assert.Contains("Dsoftw Z:\DSOFT70\onln16ft 1621049FE000099990000000099999999AFTR21049.txt 0000000000000000 ZZZZZZZZZZZZZZZZ Z:\DSOFT70\DATATS21", JetForm1Tests.Logged())
+            Assert.Contains("Dsoftw Z:\DSOFT70\onln16ft 1621049" & command & "000099990000000099999999AFTR21049.txt 0000000000000000 ZZZZZZZZZZZZZZZZ Z:\DSOFT70\DATATS21 (3 lines read)", JetForm1Tests.Logged())
             Assert.Equal({" Aktarım Tamamlandı."}, data.Messages)
         End Using
     End Sub
@@ -81,16 +107,22 @@ Public Class TransferToolsTests
         End Using
     End Sub
 
+    ' As for MC, four-digit values keep their field widths.
     <Fact>
     Public Sub MicrosKaydetStagesSalesWithTheDefaultAccount()
         Using data As New SampleFolder()
-            Ran(Of Global.EFATURA.MICROS_SATIS)("OKU", "KAYDET").Close()
+            Dim form = Ran(Of Global.EFATURA.MICROS_SATIS)("OKU")
+            form.liste2.Item(17, 0).Value = 1200
+            form.liste2.Item(16, 0).Value = "2.50"
+            form.liste2.Item(16, 1).Value = "1250.75"
+            JetForm1Tests.Press(form, "KAYDET")
+            form.Close()
             Assert.Equal({"Stok kodu Micros programında yazılmayan ürün bulundu.Kodu tanımlayıp tekrar aktarmanızı öneririz.STOK=GÜNÜN ÇORBASI",
                           "Kayıt işlemi yapıldı."}, data.Messages.Skip(2))
             Assert.Equal({"MIC0001|02|24|120 05 001|YILDIZ OTELCİLİK LTD. ŞTİ.", "MIC0002|02|24|120 0 000|MASA 7 PERAKENDE"},
                          data.Rows(StagingSatis, "SELECT [Belge No],Ay,Gün,[Cari Kodu],Ünvan1 FROM DSOFT_SFATURAB"))
-            Assert.Equal({"MIC0001|M01|IZGARA KÖFTE|PR|       2,0000|          75.000000|             150,00|8.0|0,00|0,00|0,00",
-                          "MIC0001|I05|AYRAN|AD|      13,0000|           7.500000|              97,50|18.0|0,00|0,00|0,00",
+            Assert.Equal({"MIC0001|M01|IZGARA KÖFTE|PR|    1200,0000|           2.500000|           3.000,00|8.0|0,00|0,00|0,00",
+                          "MIC0001|I05|AYRAN|AD|      13,0000|        1250.750000|          16.259,75|18.0|0,00|0,00|0,00",
                           "MIC0002|KODSUZ|GÜNÜN ÇORBASI|PR|       1,0000|          22.500000|              22,50|8.0|0,00|0,00|0,00"},
                          data.Rows(StagingSatis, "SELECT * FROM DSOFT_SFATURAH"))
         End Using
@@ -104,12 +136,17 @@ Public Class TransferToolsTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub MicrosAktarMovesTheExportAndStartsTheSalesImport()
+    <Theory>
+    <InlineData(False, "FE")>
+    <InlineData(True, "FD")>
+    Public Sub MicrosAktarMovesTheExportAndStartsTheSalesImport(replace As Boolean, command As String)
         Using data As New SampleFolder()
-            Ran(Of Global.EFATURA.MICROS_SATIS)("AKTAR").Close()
+            Dim form = Ran(Of Global.EFATURA.MICROS_SATIS)()
+            form.MEVCUTLARIDEGISTIR.Checked = replace
+            JetForm1Tests.Press(form, "AKTAR")
+            form.Close()
             Assert.False(File.Exists("C:\EFATURA\FATURA.TXT"))
-            Assert.Contains("Dsoftw z:\DSOFT70\onln16ft 1621049FE000099990000000099999999SFTR21049.txt 0000000000000000 ZZZZZZZZZZZZZZZZ z:\DSOFT70\DATATS21", JetForm1Tests.Logged())
+            Assert.Contains("Dsoftw z:\DSOFT70\onln16ft 1621049" & command & "000099990000000099999999SFTR21049.txt 0000000000000000 ZZZZZZZZZZZZZZZZ z:\DSOFT70\DATATS21 (3 lines read)", JetForm1Tests.Logged())
             Assert.Equal({" Aktarım Tamamlandı."}, data.Messages)
         End Using
     End Sub
@@ -180,10 +217,14 @@ Public Class TransferToolsTests
         End Using
     End Sub
 
+    ' As for MC, four-digit values keep their field widths.
     <Fact>
     Public Sub TrendyolKaydetStagesOneInvoicePerOrderAtNetPrices()
         Using data As New SampleFolder()
             Dim form = Typed()
+            form.liste2.Item(3, 0).Value = 1200
+            form.liste2.Item(4, 0).Value = "2,95"
+            form.liste2.Item(4, 1).Value = "1475,885"
             JetForm1Tests.Press(form, "KAYDET")
             form.Close()
             Assert.Equal({"Kayıt işlemi yapıldı."}, data.Messages)
@@ -192,8 +233,8 @@ Public Class TransferToolsTests
             Assert.Equal({"TRD0507930-00|07|05|TRD0507930-0|ELİF ŞAHİN|ELİF ŞAHİN|1234567890|0|0|MODA CAD. 12 KADIKÖY İSTANBUL" & common,
                           "TRD0507930-01|07|05|TRD0507930-1|CAN ÖZTÜRK|CAN ÖZTÜRK|1234567890|0|0|KIZILAY MAH. 3 ÇANKAYA ANKARA" & common},
                          data.Rows(Staging, "SELECT [Belge No],Ay,Gün,[Cari Kodu],Ünvan1,Ünvan4,TcKimlik,Toplam,Yekün,EkAçıklama1,EkAçıklama2,EkAçıklama3 FROM DSOFT_SFATURAB"))
-            Assert.Equal({"TRD0507930-00|INTERNET|ÇAY BARDAĞI 6 LI|AD|       2,0000|         100.000000|             200,00|18.0|0,00|0,00|0,00",
-                          "TRD0507930-01|INTERNET|TERMOS 1 LT|AD|       1,0000|          50.762710|              50,76|18.0|0,00|0,00|0,00"},
+            Assert.Equal({"TRD0507930-00|INTERNET|ÇAY BARDAĞI 6 LI|AD|    1200,0000|           2.500000|           3.000,00|18.0|0,00|0,00|0,00",
+                          "TRD0507930-01|INTERNET|TERMOS 1 LT|AD|       1,0000|        1250.750000|           1.250,75|18.0|0,00|0,00|0,00"},
                          data.Rows(Staging, "SELECT * FROM DSOFT_SFATURAH"))
         End Using
     End Sub
@@ -206,12 +247,17 @@ Public Class TransferToolsTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub TrendyolAktarMovesTheExportAndStartsTheImport()
+    <Theory>
+    <InlineData(False, "SE")>
+    <InlineData(True, "SD")>
+    Public Sub TrendyolAktarMovesTheExportAndStartsTheImport(replace As Boolean, command As String)
         Using data As New SampleFolder()
-            Ran(Of Global.EFATURA.TRENDYOL)("AKTAR").Close()
+            Dim form = Ran(Of Global.EFATURA.TRENDYOL)()
+            form.MEVCUTLARIDEGISTIR.Checked = replace
+            JetForm1Tests.Press(form, "AKTAR")
+            form.Close()
             Assert.False(File.Exists("C:\EFATURA\FATURA.TXT"))
-            Assert.Contains("Dsoftw C:\DSOFT70\onln16ft 1621001SE000099990000000099999999SFTR21001.txt 0000000000000000 ZZZZZZZZZZZZZZZZ C:\DSOFT70\DATATS21", JetForm1Tests.Logged())
+            Assert.Contains("Dsoftw C:\DSOFT70\onln16ft 1621001" & command & "000099990000000099999999SFTR21001.txt 0000000000000000 ZZZZZZZZZZZZZZZZ C:\DSOFT70\DATATS21 (3 lines read)", JetForm1Tests.Logged())
             Assert.Equal({" Aktarım Tamamlandı."}, data.Messages)
         End Using
     End Sub
