@@ -94,9 +94,10 @@ Public Class Form4
             ' Page one draws grid rows 0 to 3, or as many as there are, one receipt every 290
             ' units down (offsets 0, 290, 580, 870, in hundredths of an inch).
             For satir = 0 To Math.Min(3, BelgeSayısı.Text - 1)
-                Dim tarih As String = liste.Item(0, satir).Value
+                ' A blank date or name prints as 0, as on the later pages.
+                Dim tarih As String = If(liste.Item(0, satir).Value.ToString = "", 0, liste.Item(0, satir).Value)
                 Dim Mak As String = liste.Item(1, satir).Value
-                Dim ünv As String = liste.Item(2, satir).Value
+                Dim ünv As String = If(liste.Item(2, satir).Value.ToString = "", 0, liste.Item(2, satir).Value)
                 Dim Sehir As Double
                 Dim Telefon As Double
 
@@ -111,10 +112,8 @@ Public Class Form4
                     Sehir = liste.Item(3, satir).Value
                 End If
 
-                ' CSng narrows to Single before formatting, which keeps about seven significant
-                ' digits. For example, 12345678.91 prints as 12345679.00, with the current
-                ' culture's separators.
-                Sehirler = CSng(Sehir).ToString("N2")
+                ' Two decimals, with the current culture's separators.
+                Sehirler = Sehir.ToString("N2")
 
                 If liste.Item(4, satir).Value.ToString = "" Then
                     Telefon = 0
@@ -122,7 +121,7 @@ Public Class Form4
                     Telefon = liste.Item(4, satir).Value
                 End If
 
-                Telefonlar = CSng(Telefon).ToString("N2")
+                Telefonlar = Telefon.ToString("N2")
 
                 e.Graphics.DrawString("TAHSİLAT MAKBUZU", New Font(metin, 20, FontStyle.Regular), New SolidBrush(Color.Black), 500, 45 + sutun)
                 e.Graphics.DrawString("MIBELIO ŞİRKETİ - ALİ ÖRNEK", New Font(metin, 12, FontStyle.Bold), New SolidBrush(Color.Black), 50, 25 + sutun)
@@ -196,7 +195,7 @@ Public Class Form4
                         Dim Sehirler As String
 
 
-                        If liste.Item(0, satır).ToString = "" Then
+                        If liste.Item(0, satır).Value.ToString = "" Then
                             tarih = 0
                         Else
                             tarih = liste.Item(0, satır).Value
@@ -222,7 +221,7 @@ Public Class Form4
                             Sehir = liste.Item(3, satır).Value
                         End If
 
-                        Sehirler = CSng(Sehir).ToString("N2")
+                        Sehirler = Sehir.ToString("N2")
 
                         Dim Telefon As Double
 
@@ -232,7 +231,7 @@ Public Class Form4
                             Telefon = liste.Item(4, satır).Value
                         End If
 
-                        Telefonlar = CSng(Telefon).ToString("N2")
+                        Telefonlar = Telefon.ToString("N2")
 
 
 

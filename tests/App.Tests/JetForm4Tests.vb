@@ -31,6 +31,10 @@ Public Class JetForm4Tests
         Using data As New SampleFolder()
             Dim form = Read(data)
             Dim table = CType(form.liste.DataSource, DataSet).Tables("sheet1")
+            ' The first receipt has no date or name, and the fifth, the first of page two, no date.
+            table.Rows(0)("TARIH") = DBNull.Value
+            table.Rows(0)("UNVAN") = DBNull.Value
+            table.Rows(4)("TARIH") = DBNull.Value
             Do While table.Rows.Count > count
                 table.Rows.RemoveAt(count)
             Loop
