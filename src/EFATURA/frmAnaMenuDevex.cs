@@ -62,7 +62,7 @@ namespace EFatura
             int sistemVersiyonu = 2013;
             try
             {
-                sistemVersiyonu = int.Parse(clsTicariSistem.sistemParametreOku("VERSIYON", frmGiris.sirketKodu).ToString().Replace(".", ""));
+                sistemVersiyonu = int.Parse(clsTicariSistem.sistemParametreOku("VERSIYON", frmGiris.sirketKodu).Replace(".", ""));
             }
             catch
             {

@@ -129,7 +129,7 @@ namespace EFatura
                 this.clsTicariSistem.sqlCalistir("INSERT INTO ZZZ_LOGS (KULLANICIADI,MODULKODU,EVRAKSERI,EVRAKSIRA,ACIKLAMA) VALUES ('" + sqlMetni(girisYapanKullaniciAdi) + "','','','','" + sqlMetni(SqlComm) + "')", false);
 
                 SqlCommand myCommand = new SqlCommand(SqlComm, myConn);
-                myCommand.Parameters.AddWithValue("@SIRKETKODU", (object)sirketKodu ?? "");
+                myCommand.Parameters.AddWithValue("@SIRKETKODU", sirketKodu ?? "");
                     SqlDataReader dr = myCommand.ExecuteReader();
                     if (dr.Read())
                     {

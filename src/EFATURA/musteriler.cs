@@ -129,7 +129,7 @@ namespace EFatura
 
                     if (isEFaturaTipi == "1") efaturaTipiAdi = "TICARI";
 
-                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=" + isEFatura + ",EFATURATIPI='" + efaturaTipiAdi + "',POSTAKUTUSU='" + sqlMetin(returnString[1].ToString()) + "',VERGINUMARASI='" + sqlMetin(returnString[0].ToString()) + "',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
+                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=" + isEFatura + ",EFATURATIPI='" + efaturaTipiAdi + "',POSTAKUTUSU='" + sqlMetin(returnString[1]) + "',VERGINUMARASI='" + sqlMetin(returnString[0]) + "',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
                     clsTicariSistem.sqlCalistir(strMusteriSQL, false);
 
                     string strMUSTERIEFATURATIPI = "";
@@ -153,7 +153,7 @@ namespace EFatura
 
                     // In this branch the stored tax number comes from MUSTERI, not from the portal
                     // result.
-                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=0,POSTAKUTUSU='" + sqlMetin(returnString[1].ToString()) + "',VERGINUMARASI='" + sqlMetin(clsTicariSistem.tablodanKolonOku("VERGINUMARASI", "MUSTERI", " WHERE MUSTERIKODU='" + sqlMetin(unvan) + "'")) + "',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
+                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=0,POSTAKUTUSU='" + sqlMetin(returnString[1]) + "',VERGINUMARASI='" + sqlMetin(clsTicariSistem.tablodanKolonOku("VERGINUMARASI", "MUSTERI", " WHERE MUSTERIKODU='" + sqlMetin(unvan) + "'")) + "',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
                     clsTicariSistem.sqlCalistir(strMusteriSQL, false);
 
                     string strCariEFaturaKolonu = "";
