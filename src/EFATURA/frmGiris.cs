@@ -82,7 +82,6 @@ namespace EFatura
             SqlConnection myConn = new SqlConnection(connStringTicariSistemAna);
             try
             {
-                string durum = myConn.State.ToString();
                 myConn.Open();
                 cmbSirket.Properties.Items.Clear();
 
