@@ -456,24 +456,24 @@ namespace EFatura
 
         private void sqlYaz()
         {
-            System.IO.TextReader yaz = new StreamReader("durumkodlari.txt");
-            System.IO.TextWriter yaz2 = new StreamWriter("durumkodlarisql.txt");
+            System.IO.TextReader oku = new StreamReader("durumkodlari.txt");
+            System.IO.TextWriter yaz = new StreamWriter("durumkodlarisql.txt");
 
             for (int i = 0; i < 500; i++)
             {
-                String satir = yaz.ReadLine();
+                String satir = oku.ReadLine();
                 if (satir == null)
                 {
                     break;
                 }
-                string[] satir2 = satir.Split('|');
-                yaz2.WriteLine("INSERT INTO ZZZ_GIB_DURUMKODLARI (DURUMKODU,ACIKLAMA) VALUES ('" + sqlMetni(satir2[0].Trim()) + "','" + sqlMetni(satir2[1].Trim()) + "')");
+                string[] alanlar = satir.Split('|');
+                yaz.WriteLine("INSERT INTO ZZZ_GIB_DURUMKODLARI (DURUMKODU,ACIKLAMA) VALUES ('" + sqlMetni(alanlar[0].Trim()) + "','" + sqlMetni(alanlar[1].Trim()) + "')");
 
 
 
             }
-            yaz.Close(); yaz2.Close();
-            yaz = null; yaz2 = null;
+            oku.Close(); yaz.Close();
+            oku = null; yaz = null;
 
         }
 
