@@ -427,9 +427,9 @@ namespace EFatura
                 ///FLOAT VIRGUL BAK
                 try
                 {
-                    float ffd = 0.5f;
+                    float yarim = 0.5f;
                     String virgul = "0.50";
-                    if (float.Parse(virgul) == ffd) clsParseDegeri = ".";
+                    if (float.Parse(virgul) == yarim) clsParseDegeri = ".";
                     else clsParseDegeri = ",";
                 }
                 catch { }
