@@ -40,12 +40,12 @@ namespace EFatura
             if (chkEIrsaliye.Checked)
                 eIrsaliye = "EVET";
             EFatura.clsTicariSistem.sistemParametreKaydet("EIRSALIYE", eIrsaliye, frmGiris.sirketKodu);
-            String belGek="1";
+            String belgeNoyaYazsin="1";
             if (!chkBelgeNumarasinaYazsin.Checked)
             {
-                belGek="0";
+                belgeNoyaYazsin="0";
             }
-            EFatura.clsTicariSistem.sistemParametreKaydet("GIBBELGENOYAYAZSIN",belGek, frmGiris.sirketKodu);
+            EFatura.clsTicariSistem.sistemParametreKaydet("GIBBELGENOYAYAZSIN",belgeNoyaYazsin, frmGiris.sirketKodu);
             String tlGit = "1";
             if (!chkFaturaDoviz.Checked)
             {
