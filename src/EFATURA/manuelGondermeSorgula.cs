@@ -159,9 +159,9 @@ namespace EFatura
             }
             int rowHandle = selectedRowHandles[0];
 
-            string postaKutusu = gridView2.GetRowCellValue(rowHandle, gridView2.Columns[0]).ToString();
+            string vergiNumarasi = gridView2.GetRowCellValue(rowHandle, gridView2.Columns[0]).ToString();
 
-            string unvan = gridView2.GetRowCellValue(rowHandle, gridView2.Columns[2]).ToString();
+            string postaKutusu = gridView2.GetRowCellValue(rowHandle, gridView2.Columns[2]).ToString();
 
             // In test mode the invoice goes to a fixed test recipient, and the row values read
             // above are not used.
@@ -178,7 +178,7 @@ namespace EFatura
             {
                 clsEFatura.login(frmGiris.portalUser, frmGiris.portalSifre, eIslemBelgeSenaryoTipi.EFATURA);
 
-                clsEFatura.sendInvoiceOrDespatch(frmGiris.bizimVergiNoTCKimlikNo, frmGiris.gondericiBirimPostaKutusu, postaKutusu, unvan, txtUBLTr.EditValue.ToString(), eIslemBelgeSenaryoTipi.EFATURA, "", false);
+                clsEFatura.sendInvoiceOrDespatch(frmGiris.bizimVergiNoTCKimlikNo, frmGiris.gondericiBirimPostaKutusu, vergiNumarasi, postaKutusu, txtUBLTr.EditValue.ToString(), eIslemBelgeSenaryoTipi.EFATURA, "", false);
 
                 clsEFatura.logout(eIslemBelgeSenaryoTipi.EFATURA);
             }
