@@ -110,30 +110,30 @@ namespace EFatura
 
                 if (returnString[0] != "")
                 {
-                    string unvan = gridView1.GetRowCellValue(i, "MUSTERIKODU").ToString();
+                    string musteriKodu = gridView1.GetRowCellValue(i, "MUSTERIKODU").ToString();
                     string  strMusteriSQL = "";
 
                     // The row must exist before the UPDATE below can set its values.
-                    if (!clsTicariSistem.cariVarmi_ZZZ_EFATURA_CARI_HESAPLAR(unvan))
+                    if (!clsTicariSistem.cariVarmi_ZZZ_EFATURA_CARI_HESAPLAR(musteriKodu))
                     {
-                        clsTicariSistem.sqlCalistir("INSERT INTO ZZZ_EFATURA_CARI_HESAPLAR (MUSTERIKODU,EFATURA,EFATURATIPI) VALUES ('" + sqlMetin(unvan) + "',0,'TEMEL')", false);
+                        clsTicariSistem.sqlCalistir("INSERT INTO ZZZ_EFATURA_CARI_HESAPLAR (MUSTERIKODU,EFATURA,EFATURATIPI) VALUES ('" + sqlMetin(musteriKodu) + "',0,'TEMEL')", false);
                     }
 
                     int isEFatura = 1;
                     string isEFaturaTipi = "1";
                     string efaturaTipiAdi = "TEMEL";
                     string efaturaTipi = clsTicariSistem.sistemParametreOku("CARIEFATURAKOLONU", frmGiris.sirketKodu);
-                    string dbIsEFaturaTipi = clsTicariSistem.tablodanKolonOku("EFATURATIPI", "MUSTERI", (" wHERE MUSTERIKODU='" + sqlMetin(unvan) + "'"));
+                    string dbIsEFaturaTipi = clsTicariSistem.tablodanKolonOku("EFATURATIPI", "MUSTERI", (" wHERE MUSTERIKODU='" + sqlMetin(musteriKodu) + "'"));
                     if (dbIsEFaturaTipi == "1") isEFaturaTipi = "1";
                     else isEFaturaTipi = "2";
 
                     if (isEFaturaTipi == "1") efaturaTipiAdi = "TICARI";
 
-                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=" + isEFatura + ",EFATURATIPI='" + efaturaTipiAdi + "',POSTAKUTUSU='" + sqlMetin(returnString[1]) + "',VERGINUMARASI='" + sqlMetin(returnString[0]) + "',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
+                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=" + isEFatura + ",EFATURATIPI='" + efaturaTipiAdi + "',POSTAKUTUSU='" + sqlMetin(returnString[1]) + "',VERGINUMARASI='" + sqlMetin(returnString[0]) + "',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(musteriKodu) + "'";
                     clsTicariSistem.sqlCalistir(strMusteriSQL, false);
 
                     string strMUSTERIEFATURATIPI = "";
-                    strMUSTERIEFATURATIPI = "UPDATE MUSTERI SET EFATURA='" + isEFatura + "',EFATURATIPI='" + isEFaturaTipi  + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
+                    strMUSTERIEFATURATIPI = "UPDATE MUSTERI SET EFATURA='" + isEFatura + "',EFATURATIPI='" + isEFaturaTipi  + "' where MUSTERIKODU='" + sqlMetin(musteriKodu) + "'";
 
                     if (strMUSTERIEFATURATIPI != "")
                     {
@@ -143,27 +143,27 @@ namespace EFatura
                 else
                 {
                     string efaturaCheck = "";
-                    string unvan = gridView1.GetRowCellValue(i, "MUSTERIKODU").ToString();
+                    string musteriKodu = gridView1.GetRowCellValue(i, "MUSTERIKODU").ToString();
                     string strMusteriSQL = "";
 
-                    if (!clsTicariSistem.cariVarmi_ZZZ_EFATURA_CARI_HESAPLAR(unvan))
+                    if (!clsTicariSistem.cariVarmi_ZZZ_EFATURA_CARI_HESAPLAR(musteriKodu))
                     {
-                        clsTicariSistem.sqlCalistir("INSERT INTO ZZZ_EFATURA_CARI_HESAPLAR (MUSTERIKODU,EFATURA,EFATURATIPI) VALUES ('" + sqlMetin(unvan) + "',0,'EARSIV')", false);
+                        clsTicariSistem.sqlCalistir("INSERT INTO ZZZ_EFATURA_CARI_HESAPLAR (MUSTERIKODU,EFATURA,EFATURATIPI) VALUES ('" + sqlMetin(musteriKodu) + "',0,'EARSIV')", false);
                     }
 
                     // In this branch the stored tax number comes from MUSTERI, not from the portal
                     // result.
-                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=0,POSTAKUTUSU='" + sqlMetin(returnString[1]) + "',VERGINUMARASI='" + sqlMetin(clsTicariSistem.tablodanKolonOku("VERGINUMARASI", "MUSTERI", " WHERE MUSTERIKODU='" + sqlMetin(unvan) + "'")) + "',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
+                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=0,POSTAKUTUSU='" + sqlMetin(returnString[1]) + "',VERGINUMARASI='" + sqlMetin(clsTicariSistem.tablodanKolonOku("VERGINUMARASI", "MUSTERI", " WHERE MUSTERIKODU='" + sqlMetin(musteriKodu) + "'")) + "',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(musteriKodu) + "'";
                     clsTicariSistem.sqlCalistir(strMusteriSQL, false);
 
                     string strCariEFaturaKolonu = "";
                     string strMUSTERIEFATURATIPI = "";
                     strCariEFaturaKolonu = EFatura.clsTicariSistem.sistemParametreOku("CARIEFATURAKOLONU", EFatura.frmGiris.sirketKodu);
-                    string dbIsEFaturaTipi = clsTicariSistem.tablodanKolonOku("EFATURATIPI", "MUSTERI", (" wHERE MUSTERIKODU='" + sqlMetin(unvan) + "'"));
+                    string dbIsEFaturaTipi = clsTicariSistem.tablodanKolonOku("EFATURATIPI", "MUSTERI", (" wHERE MUSTERIKODU='" + sqlMetin(musteriKodu) + "'"));
 
                     efaturaCheck = "0";
                     
-                    strMUSTERIEFATURATIPI = "UPDATE MUSTERI SET EFATURA='0',EFATURATIPI='" + efaturaCheck + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
+                    strMUSTERIEFATURATIPI = "UPDATE MUSTERI SET EFATURA='0',EFATURATIPI='" + efaturaCheck + "' where MUSTERIKODU='" + sqlMetin(musteriKodu) + "'";
 
                     if (strMUSTERIEFATURATIPI != "")
                     {
@@ -211,9 +211,8 @@ namespace EFatura
                 {
                     // Columns[3], [9] and [2] are MUSTERIKODU, VERGINUMARASI and EFATURATIPI only
                     // because of their order in the designer's AddRange list. Reordering that list
-                    // changes which values are read here. The variable unvan holds the customer
-                    // code.
-                    string unvan = gridView1.GetRowCellValue(i, gridView1.Columns[3]).ToString();
+                    // changes which values are read here.
+                    string musteriKodu = gridView1.GetRowCellValue(i, gridView1.Columns[3]).ToString();
                     string vergiNumarasi = gridView1.GetRowCellValue(i, gridView1.Columns[9]).ToString().Replace(" ", "");
 
                     string [] returnString = efatura.musteriEfaturaMukellefimi(vergiNumarasi.Replace(" ", "").Trim());
@@ -262,12 +261,12 @@ namespace EFatura
 
                     // The UPDATE below only changes an existing row, so a row for this customer
                     // code is inserted first when none exists.
-                    if (!clsTicariSistem.cariVarmi_ZZZ_EFATURA_CARI_HESAPLAR(unvan))
+                    if (!clsTicariSistem.cariVarmi_ZZZ_EFATURA_CARI_HESAPLAR(musteriKodu))
                     {
-                        clsTicariSistem.sqlCalistir("INSERT INTO ZZZ_EFATURA_CARI_HESAPLAR (MUSTERIKODU,EFATURA,EFATURATIPI,SIRKETKODU) VALUES ('" + sqlMetin(unvan) + "',0,'','" + sqlMetin(frmGiris.sirketKodu) + "')", false);
+                        clsTicariSistem.sqlCalistir("INSERT INTO ZZZ_EFATURA_CARI_HESAPLAR (MUSTERIKODU,EFATURA,EFATURATIPI,SIRKETKODU) VALUES ('" + sqlMetin(musteriKodu) + "',0,'','" + sqlMetin(frmGiris.sirketKodu) + "')", false);
                     }
 
-                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=" + isEFatura + ",EFATURATIPI='" + sqlMetin(strFaturaTipi) + "',POSTAKUTUSU='" + sqlMetin(strPostaKutusu) + "',VERGINUMARASI='" + sqlMetin(vergiNumarasi) +"',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
+                    strMusteriSQL = "UPDATE ZZZ_EFATURA_CARI_HESAPLAR SET EFATURA=" + isEFatura + ",EFATURATIPI='" + sqlMetin(strFaturaTipi) + "',POSTAKUTUSU='" + sqlMetin(strPostaKutusu) + "',VERGINUMARASI='" + sqlMetin(vergiNumarasi) +"',SIRKETKODU='" + sqlMetin(frmGiris.sirketKodu) + "' where MUSTERIKODU='" + sqlMetin(musteriKodu) + "'";
                     clsTicariSistem.sqlCalistir(strMusteriSQL, false);
 
                     //EÖER SİSTEM EARSİV VEYA EFATURA OLARAK KURULMUŞSA MÜŞTERİ TARAFINDA GÜNCELLEME YAPILIYOR
@@ -277,11 +276,11 @@ namespace EFatura
                     strCariEFaturaKolonu = EFatura.clsTicariSistem.sistemParametreOku("CARIEFATURAKOLONU", EFatura.frmGiris.sirketKodu);
                     if (isEFatura == 1)
                     {
-                        strMUSTERIEFATURATIPI = "UPDATE MUSTERI SET EFATURA='" + isEFatura + "',EFATURATIPI='" + isEFaturaTipi  + "' where MUSTERIKODU='" + sqlMetin(unvan) + "'";
+                        strMUSTERIEFATURATIPI = "UPDATE MUSTERI SET EFATURA='" + isEFatura + "',EFATURATIPI='" + isEFaturaTipi  + "' where MUSTERIKODU='" + sqlMetin(musteriKodu) + "'";
                     }
                     else
                     {
-                        strMUSTERIEFATURATIPI = "UPDATE MUSTERI SET EFATURA='" + isEFatura + "',EFATURATIPI=0 where MUSTERIKODU='" + sqlMetin(unvan) + "'";
+                        strMUSTERIEFATURATIPI = "UPDATE MUSTERI SET EFATURA='" + isEFatura + "',EFATURATIPI=0 where MUSTERIKODU='" + sqlMetin(musteriKodu) + "'";
                     }
 
                     if (strMUSTERIEFATURATIPI != "")
@@ -319,10 +318,10 @@ namespace EFatura
             bool isIslem = true;
             if (isIslem)
             {
-                string unvan = gridView1.GetRowCellValue(selectedRow, gridView1.Columns[3]).ToString();
+                string musteriKodu = gridView1.GetRowCellValue(selectedRow, gridView1.Columns[3]).ToString();
                 // The code is handed over through a static field, so it must be set before the
                 // dialog is created.
-                frmMusteriEsleme.musteriKodu = unvan;
+                frmMusteriEsleme.musteriKodu = musteriKodu;
                 frmMusteriEsleme f = new frmMusteriEsleme();
 
                 f.ShowDialog();
