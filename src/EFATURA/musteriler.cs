@@ -33,11 +33,11 @@ namespace EFatura
         private void btnListele_Click(object sender, EventArgs e)
         {
             System.Data.SqlClient.SqlConnection 
-                connectionString = 
+                myConn = 
                 new System.Data.SqlClient.SqlConnection(frmGiris.connStringTicariSistem);
             try
             {
-                connectionString.Open();
+                myConn.Open();
                 string strSQL = "";
                 // Without the check box only EFATURA=0 customers are listed, and with it only
                 // EFATURA=1. The two groups never appear together.
@@ -67,7 +67,7 @@ namespace EFatura
                 // TICARI, '2' as TEMEL, and anything else as TANIMSIZ.
                 strSQL = "SELECT 'false' as islem,M.ID AS MUSTERIID,M.MUSTERIKODU AS MUSTERIKODU,M.UNVAN AS UNVAN,M.ADRES AS ADRES,'' AS SOKAK,'' AS CADDE,M.POSTAKODU AS POSTAKODU,M.ILCE AS ILCE,M.IL AS IL,'Türkiye' AS ULKE,'' AS TELEFONALANKODU,M.TELEFON AS TELEFON,M.FAKS AS FAKS,M.VERGIDAIRESI AS VERGIDAIRESI,M.VERGINUMARASI AS VERGINUMARASI,M.WEB  AS WEB,M.EMAIL AS EPOSTA,(M.EFATURA) as EFATURA,(CASE WHEN M.EFATURATIPI='1' THEN 'TICARI' WHEN M.EFATURATIPI='2' THEN 'TEMEL' ELSE 'TANIMSIZ' END) as EFATURATIPI,ISNULL((SELECT TOP 1 POSTAKUTUSU FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU,ISNULL((SELECT TOP 1 POSTAKUTUSU1 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU1<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU1,ISNULL((SELECT TOP 1 POSTAKUTUSU2 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU2<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU2,ISNULL((SELECT TOP 1 POSTAKUTUSU3 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU3<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU3,ISNULL((SELECT TOP 1 POSTAKUTUSU4 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU4<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU4,ISNULL((SELECT TOP 1 POSTAKUTUSU5 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU5<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU5,ISNULL((SELECT TOP 1 POSTAKUTUSU6 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU6<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU6,ISNULL((SELECT TOP 1 POSTAKUTUSU7 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU7<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU7,ISNULL((SELECT TOP 1 POSTAKUTUSU8 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU8<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU8,ISNULL((SELECT TOP 1 POSTAKUTUSU9 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU9<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU9,ISNULL((SELECT TOP 1 POSTAKUTUSU10 FROM ZZZ_EFATURA_CARI_HESAPLAR ZCH WHERE ZCH.MUSTERIKODU=M.MUSTERIKODU AND ZCH.POSTAKUTUSU10<>''),'POSTAKUTUSU TANIMSIZ') as POSTAKUTUSU10 FROM MUSTERI M WHERE 1=1 " + filterUnvan + filterKod + filterEFatura;
                 DataSet dsResultSet = new DataSet();
-                System.Data.SqlClient.SqlDataAdapter sda = new System.Data.SqlClient.SqlDataAdapter(strSQL, connectionString);
+                System.Data.SqlClient.SqlDataAdapter sda = new System.Data.SqlClient.SqlDataAdapter(strSQL, myConn);
                 // Zero lets the query run with no time limit.
                 sda.SelectCommand.CommandTimeout = 0;
                 if (filterUnvan != "")
@@ -81,13 +81,13 @@ namespace EFatura
                 sda.Fill(dsResultSet);
                 gridListe.DataSource = dsResultSet.Tables[0];
 
-                connectionString.Dispose();
-                connectionString.Close();
+                myConn.Dispose();
+                myConn.Close();
             }
             catch (Exception ex)
             {
                 // The grid keeps its previous data; the message says why.
-                connectionString.Close();
+                myConn.Close();
                 MessageBox.Show(ex.Message);
             }
         }
