@@ -44,7 +44,7 @@ namespace EFatura
             this.popup = new System.Windows.Forms.ContextMenuStrip(this.components);
             this.seçiliMüşteriyeKarşıKoduTanımlaToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
             this.gridView1 = new DevExpress.XtraGrid.Views.Grid.GridView();
-            this.gridID = new DevExpress.XtraGrid.Columns.GridColumn();
+            this.gridISLEM = new DevExpress.XtraGrid.Columns.GridColumn();
             this.checkBoxColumn = new DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit();
             this.gridEFATURA = new DevExpress.XtraGrid.Columns.GridColumn();
             this.gridFATURATIPI = new DevExpress.XtraGrid.Columns.GridColumn();
@@ -224,7 +224,7 @@ namespace EFatura
             // gridView1
             // 
             this.gridView1.Columns.AddRange(new DevExpress.XtraGrid.Columns.GridColumn[] {
-            this.gridID,
+            this.gridISLEM,
             this.gridEFATURA,
             this.gridFATURATIPI,
             this.gridMUSTERIKODU,
@@ -252,17 +252,17 @@ namespace EFatura
             this.gridView1.Name = "gridView1";
             this.gridView1.OptionsSelection.MultiSelect = true;
             // 
-            // gridID
+            // gridISLEM
             // 
-            this.gridID.Caption = "Seç";
-            this.gridID.ColumnEdit = this.checkBoxColumn;
-            this.gridID.FieldName = "islem";
-            this.gridID.Name = "gridID";
-            this.gridID.OptionsFilter.AllowAutoFilter = false;
-            this.gridID.OptionsFilter.AllowFilter = false;
-            this.gridID.Visible = true;
-            this.gridID.VisibleIndex = 0;
-            this.gridID.Width = 41;
+            this.gridISLEM.Caption = "Seç";
+            this.gridISLEM.ColumnEdit = this.checkBoxColumn;
+            this.gridISLEM.FieldName = "islem";
+            this.gridISLEM.Name = "gridISLEM";
+            this.gridISLEM.OptionsFilter.AllowAutoFilter = false;
+            this.gridISLEM.OptionsFilter.AllowFilter = false;
+            this.gridISLEM.Visible = true;
+            this.gridISLEM.VisibleIndex = 0;
+            this.gridISLEM.Width = 41;
             // 
             // checkBoxColumn
             // 
@@ -526,7 +526,7 @@ namespace EFatura
         private DevExpress.XtraGrid.Columns.GridColumn gridFATURATIPI;
         private DevExpress.XtraEditors.SimpleButton btnGIBPortaldanSorgula;
         private DevExpress.XtraEditors.SimpleButton btnIslemYap;
-        private DevExpress.XtraGrid.Columns.GridColumn gridID;
+        private DevExpress.XtraGrid.Columns.GridColumn gridISLEM;
         private DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit checkBoxColumn;
         private System.Windows.Forms.ContextMenuStrip popup;
         private System.Windows.Forms.ToolStripMenuItem seçiliMüşteriyeKarşıKoduTanımlaToolStripMenuItem;
