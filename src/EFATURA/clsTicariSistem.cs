@@ -251,7 +251,7 @@ namespace EFatura
                 conn.Close();
                 if (mesajCiksinmi)
                 {
-                    MessageBox.Show(xx.Message.ToString(), "...:::Bilgi:::...", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                    MessageBox.Show(xx.Message, "...:::Bilgi:::...", MessageBoxButtons.OK, MessageBoxIcon.Information);
                 }
             }
         }
@@ -276,7 +276,7 @@ namespace EFatura
                 conn.Close();
                 if (mesajCiksinmi)
                 {
-                    MessageBox.Show(xx.Message.ToString(), "...:::Bilgi:::...", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                    MessageBox.Show(xx.Message, "...:::Bilgi:::...", MessageBoxButtons.OK, MessageBoxIcon.Information);
                 }
             }
         }
@@ -354,7 +354,7 @@ namespace EFatura
                 conn.Close();
                 if (mesajCiksinmi)
                 {
-                    MessageBox.Show(mesajBasarisiz+" "+xx.Message.ToString(), "...:::Bilgi:::...", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                    MessageBox.Show(mesajBasarisiz+" "+xx.Message, "...:::Bilgi:::...", MessageBoxButtons.OK, MessageBoxIcon.Information);
                 }
             }
         }
@@ -763,7 +763,7 @@ namespace EFatura
             }
             catch (Exception Ex)
             {
-                MessageBox.Show(Ex.Message.ToString(), "Excel Olusturma Hatası");
+                MessageBox.Show(Ex.Message, "Excel Olusturma Hatası");
             }
 
         }
@@ -795,7 +795,7 @@ namespace EFatura
             {
                 conn.Close();
                 sonuc = 1;
-                MessageBox.Show("sonGibKaldigiSira Hatası"+xhx.Message.ToString());
+                MessageBox.Show("sonGibKaldigiSira Hatası"+xhx.Message);
             }
             return sonuc;
         }
@@ -822,7 +822,7 @@ namespace EFatura
             {
                 conn.Close();
                 sonuc = 1;
-                MessageBox.Show("sonGibKaldigiSira Hatası" + xhx.Message.ToString());
+                MessageBox.Show("sonGibKaldigiSira Hatası" + xhx.Message);
             }
             return sonuc;
         }
@@ -850,7 +850,7 @@ namespace EFatura
             {
                 conn.Close();
                 sonuc = "";
-                MessageBox.Show("tablodanKolonOku KODU Hatası " + kolon + " " + tabloAdi + " " + whereCumlesi + xx.Message.ToString());
+                MessageBox.Show("tablodanKolonOku KODU Hatası " + kolon + " " + tabloAdi + " " + whereCumlesi + xx.Message);
             }
             return sonuc;
         }
@@ -878,7 +878,7 @@ namespace EFatura
             {
                 conn.Close();
                 sonuc = "";
-                MessageBox.Show("tablodanKolonOku KODU Hatası " + kolon + " " + tabloAdi + " " + whereCumlesi + xx.Message.ToString());
+                MessageBox.Show("tablodanKolonOku KODU Hatası " + kolon + " " + tabloAdi + " " + whereCumlesi + xx.Message);
             }
             return sonuc;
         }
