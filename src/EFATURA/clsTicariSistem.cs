@@ -223,8 +223,6 @@ namespace EFatura
 
         public string sayininTamKismi(double doubleSayi)
         {
-            string sayi = doubleSayi.ToString();
-
             string guncelMaliyet = "0";
             guncelMaliyet = Math.Truncate(doubleSayi).ToString("0");
             return guncelMaliyet;
@@ -232,7 +230,6 @@ namespace EFatura
 
         public void sqlCalistir(string sql, bool mesajCiksinmi)
         {
-            string mesaj = "GUNCELLEME";
             SqlConnection conn = new SqlConnection(EFatura.frmGiris.connStringTicariSistem);
             try
             {
@@ -718,13 +715,11 @@ namespace EFatura
         {
             try
             {
-                string[] dataArr = new string[lvList.Columns.Count];
                 StreamWriter sw = new StreamWriter(dosyaAdi.Trim(), false, System.Text.Encoding.Default);
                 sw.AutoFlush = true;
-                int i = 0; int Gen;
+                int i = 0;
                 for (i = 0; i < lvList.Columns.Count; i++)
                 {
-                    Gen = lvList.Columns[i].Width;
                     try
                     {
                         string Baslik = "\t" + lvList.Columns[i].Text.ToString();
@@ -735,13 +730,9 @@ namespace EFatura
                     }
                 }
                 sw.Write("\n");
-                int myIndex = 1;
                 int x = 0; string item;
                 for (x = 0; x < lvList.Items.Count; x++)
                 {
-                    if (myIndex <= lvList.Items.Count)
-                        myIndex++;
-
                     item = "";
                     for (i = 0; i < lvList.Columns.Count; i++)
                     {
