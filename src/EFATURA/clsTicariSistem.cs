@@ -223,9 +223,7 @@ namespace EFatura
 
         public string sayininTamKismi(double doubleSayi)
         {
-            string guncelMaliyet = "0";
-            guncelMaliyet = Math.Truncate(doubleSayi).ToString("0");
-            return guncelMaliyet;
+            return Math.Truncate(doubleSayi).ToString("0");
         }
 
         public void sqlCalistir(string sql, bool mesajCiksinmi)
@@ -546,8 +544,7 @@ namespace EFatura
             try
             {
                 conn.Open();
-                string sql = "";
-                    sql = "SELECT * FROM MUSTERI WHERE REPLACE(VERGINUMARASI,' ','')=@vergiNumarasi";
+                string sql = "SELECT * FROM MUSTERI WHERE REPLACE(VERGINUMARASI,' ','')=@vergiNumarasi";
                 SqlCommand sqlComm = new SqlCommand(sql, conn);
                 sqlComm.Parameters.AddWithValue("@vergiNumarasi", vergiNumarasi ?? "");
                 SqlDataReader sqlDataReader = sqlComm.ExecuteReader();
@@ -573,8 +570,7 @@ namespace EFatura
             try
             {
                 conn.Open();
-                string sql = "";
-                sql = "SELECT * FROM MUSTERI WHERE REPLACE(VERGINUMARASI,' ','')=@vergiNumarasi";
+                string sql = "SELECT * FROM MUSTERI WHERE REPLACE(VERGINUMARASI,' ','')=@vergiNumarasi";
                 SqlCommand sqlComm = new SqlCommand(sql, conn);
                 sqlComm.Parameters.AddWithValue("@vergiNumarasi", vergiNumarasi ?? "");
                 SqlDataReader sqlDataReader = sqlComm.ExecuteReader();
@@ -876,8 +872,7 @@ namespace EFatura
 
         public static string sagdanOku(string param, int length)
         {
-            string result = param.Substring(param.Length - length, length);
-            return result;
+            return param.Substring(param.Length - length, length);
         }
 
         public static string soldanOku(string param, int length)
@@ -897,8 +892,7 @@ namespace EFatura
         public static string sagdanOkuSagaDayali(string param, int length)
         {
             param = "                                                                                 " + param;
-            string result = param.Substring(param.Length - length, length);
-            return result;
+            return param.Substring(param.Length - length, length);
         }
 
         public static string soldanOkuSolaDayali(string param, int length)
