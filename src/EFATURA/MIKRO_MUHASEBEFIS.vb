@@ -73,7 +73,7 @@ Public Class MIKRO_MUHASEBEFIS
         command.ExecuteNonQuery()
         con1.Close()
 
-        Dim no, fistarih, fishesapkodu, fisbelgeno, fiscarikodu, fisalacak, fisbelgetipi, fisborc, fisodemetipi As String
+        Dim no, fistarih, fishesapkodu, fisbelgeno, fiscarikodu, fisborc, fisbelgetipi, fisalacak, fisodemetipi As String
         Dim FİŞAÇIKLAMA, ACIKLAMA As String
         Dim fisnosayac, i, say As Integer
 
@@ -110,8 +110,8 @@ Public Class MIKRO_MUHASEBEFIS
                 ' The customer account is the 120 receivables group followed by the sheet's
                 ' customer code.
                 fishesapkodu = "120." & liste.Item(4, i).Value.ToString
-                fisalacak = liste.Item(8, i).Value
-                fisborc = "0"
+                fisborc = liste.Item(8, i).Value
+                fisalacak = "0"
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -124,7 +124,7 @@ Public Class MIKRO_MUHASEBEFIS
                 Dim komut8 As New OleDbCommand
                 con1.Open()
                 komut8.Connection = con1
-                FisKomutunuHazirla(komut8, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut8, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut8.ExecuteNonQuery()
                 con1.Close()
 
@@ -134,16 +134,16 @@ Public Class MIKRO_MUHASEBEFIS
                 fistarih = liste.Item(0, i).Value
                 fistarih = Mid(fistarih, 1, 10)
                 fishesapkodu = TSATIS.Text
-                fisalacak = "0"
-                fisborc = liste.Item(8, i).Value
+                fisborc = "0"
+                fisalacak = liste.Item(8, i).Value
                 Dim bolenTopTutar As Double
                 ' Dividing by 1.18 treats the sheet amount as including 18% VAT. For example, 118
                 ' gives 100 net, and the VAT line below gets 118 - 100 = 18.
-                bolenTopTutar = fisborc / 1.18
+                bolenTopTutar = fisalacak / 1.18
                 ' No rounding is done. For example, 100 becomes 84.7457627118644, and the VAT line
                 ' gets 15.2542372881356. Both are stored as text in the current culture's number
                 ' format.
-                fisborc = bolenTopTutar
+                fisalacak = bolenTopTutar
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -155,7 +155,7 @@ Public Class MIKRO_MUHASEBEFIS
                 Dim komut2 As New OleDbCommand
                 con1.Open()
                 komut2.Connection = con1
-                FisKomutunuHazirla(komut2, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut2, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut2.ExecuteNonQuery()
                 con1.Close()
 
@@ -163,12 +163,12 @@ Public Class MIKRO_MUHASEBEFIS
                 fistarih = liste.Item(0, i).Value
                 fistarih = Mid(fistarih, 1, 10)
                 fishesapkodu = TSATISKDV.Text
-                fisalacak = "0"
-                fisborc = liste.Item(8, i).Value
+                fisborc = "0"
+                fisalacak = liste.Item(8, i).Value
                 Dim Bolen, TopTutar, Fark As Double
-                Bolen = fisborc / 1.18
-                Fark = fisborc - Bolen
-                fisborc = Fark
+                Bolen = fisalacak / 1.18
+                Fark = fisalacak - Bolen
+                fisalacak = Fark
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -180,7 +180,7 @@ Public Class MIKRO_MUHASEBEFIS
                 Dim komut7 As New OleDbCommand
                 con1.Open()
                 komut7.Connection = con1
-                FisKomutunuHazirla(komut7, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut7, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut7.ExecuteNonQuery()
                 con1.Close()
 
@@ -192,8 +192,8 @@ Public Class MIKRO_MUHASEBEFIS
                 If liste.Item(9, i).Value = "ÖN" Then fishesapkodu = TKASA.Text
                 If liste.Item(9, i).Value = "N" Then fishesapkodu = TKASA.Text
                 If liste.Item(9, i).Value = "K" Then fishesapkodu = TPOS.Text
-                fisalacak = liste.Item(8, i).Value
-                fisborc = "0"
+                fisborc = liste.Item(8, i).Value
+                fisalacak = "0"
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -205,7 +205,7 @@ Public Class MIKRO_MUHASEBEFIS
                 Dim komut3 As New OleDbCommand
                 con1.Open()
                 komut3.Connection = con1
-                FisKomutunuHazirla(komut3, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut3, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut3.ExecuteNonQuery()
 
 
@@ -213,8 +213,8 @@ Public Class MIKRO_MUHASEBEFIS
                 fistarih = liste.Item(0, i).Value
                 fistarih = Mid(fistarih, 1, 10)
                 fishesapkodu = "120." & liste.Item(4, i).Value.ToString
-                fisalacak = "0"
-                fisborc = liste.Item(8, i).Value
+                fisborc = "0"
+                fisalacak = liste.Item(8, i).Value
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -225,7 +225,7 @@ Public Class MIKRO_MUHASEBEFIS
 
                 ' komut3 is still on the open con1, so this second insert runs on the same
                 ' connection before it closes below.
-                FisKomutunuHazirla(komut3, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut3, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut3.ExecuteNonQuery()
                 con1.Close()
                 İşlem.Text = "FişNo-TakipNo:" & no & "-" & fisbelgeno
@@ -251,8 +251,8 @@ Public Class MIKRO_MUHASEBEFIS
                 fistarih = liste.Item(0, i).Value
                 fistarih = Mid(fistarih, 1, 10)
                 fishesapkodu = "120." & liste.Item(4, i).Value.ToString
-                fisalacak = "0"
-                fisborc = liste.Item(8, i).Value
+                fisborc = "0"
+                fisalacak = liste.Item(8, i).Value
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -264,7 +264,7 @@ Public Class MIKRO_MUHASEBEFIS
                 Dim komut5 As New OleDbCommand
                 con1.Open()
                 komut5.Connection = con1
-                FisKomutunuHazirla(komut5, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut5, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut5.ExecuteNonQuery()
                 con1.Close()
 
@@ -274,13 +274,13 @@ Public Class MIKRO_MUHASEBEFIS
                 fistarih = liste.Item(0, i).Value
                 fistarih = Mid(fistarih, 1, 10)
                 ' A cancellation mirrors a sale with debit and credit swapped. The net amount and
-                ' VAT are credited to the cancellation accounts, and cash or POS is debited.
+                ' VAT are debited to the cancellation accounts, and cash or POS is credited.
                 fishesapkodu = TIPTALSATIS.Text
-                fisalacak = liste.Item(8, i).Value
+                fisborc = liste.Item(8, i).Value
                 Dim bolenTopTutar As Double
-                bolenTopTutar = fisalacak / 1.18
-                fisalacak = bolenTopTutar
-                fisborc = "0"
+                bolenTopTutar = fisborc / 1.18
+                fisborc = bolenTopTutar
+                fisalacak = "0"
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -292,7 +292,7 @@ Public Class MIKRO_MUHASEBEFIS
                 Dim komut91 As New OleDbCommand
                 con1.Open()
                 komut91.Connection = con1
-                FisKomutunuHazirla(komut91, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut91, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut91.ExecuteNonQuery()
                 con1.Close()
 
@@ -300,14 +300,14 @@ Public Class MIKRO_MUHASEBEFIS
                 fistarih = liste.Item(0, i).Value
                 fistarih = Mid(fistarih, 1, 10)
                 fishesapkodu = TIPTALKDV.Text
-                fisalacak = liste.Item(8, i).Value
+                fisborc = liste.Item(8, i).Value
                 Dim bolenTopTutar2, topTutarFark As Double
                 ' Same 18% split as for sales. For example, 118 gives 100 for the cancellation
                 ' sales line and 18 here.
-                bolenTopTutar2 = fisalacak / 1.18
-                topTutarFark = fisalacak - bolenTopTutar2
-                fisalacak = topTutarFark
-                fisborc = "0"
+                bolenTopTutar2 = fisborc / 1.18
+                topTutarFark = fisborc - bolenTopTutar2
+                fisborc = topTutarFark
+                fisalacak = "0"
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -319,7 +319,7 @@ Public Class MIKRO_MUHASEBEFIS
                 Dim komut92 As New OleDbCommand
                 con1.Open()
                 komut92.Connection = con1
-                FisKomutunuHazirla(komut92, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut92, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut92.ExecuteNonQuery()
                 con1.Close()
 
@@ -329,8 +329,8 @@ Public Class MIKRO_MUHASEBEFIS
                 If liste.Item(9, i).Value = "ÖN" Then fishesapkodu = TKASA.Text
                 If liste.Item(9, i).Value = "N" Then fishesapkodu = TKASA.Text
                 If liste.Item(9, i).Value = "K" Then fishesapkodu = TPOS.Text
-                fisalacak = "0"
-                fisborc = liste.Item(8, i).Value
+                fisborc = "0"
+                fisalacak = liste.Item(8, i).Value
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -342,15 +342,15 @@ Public Class MIKRO_MUHASEBEFIS
                 Dim komut31 As New OleDbCommand
                 con1.Open()
                 komut31.Connection = con1
-                FisKomutunuHazirla(komut31, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut31, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut31.ExecuteNonQuery()
 
                 no = fisnosayac
                 fistarih = liste.Item(0, i).Value
                 fistarih = Mid(fistarih, 1, 10)
                 fishesapkodu = "120." & liste.Item(4, i).Value.ToString
-                fisalacak = liste.Item(8, i).Value
-                fisborc = "0"
+                fisborc = liste.Item(8, i).Value
+                fisalacak = "0"
                 fisbelgetipi = liste.Item(13, i).Value
                 fisbelgeno = liste.Item(12, i).Value
                 fiscarikodu = "120." & liste.Item(4, i).Value.ToString
@@ -361,7 +361,7 @@ Public Class MIKRO_MUHASEBEFIS
 
                 ' komut31 is reused on the still-open con1 the same way as komut3 in the sale
                 ' branch.
-                FisKomutunuHazirla(komut31, no, fistarih, fishesapkodu, fisalacak, fisborc, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
+                FisKomutunuHazirla(komut31, no, fistarih, fishesapkodu, fisborc, fisalacak, fisbelgetipi, fisbelgeno, fiscarikodu, fisodemetipi, FİŞAÇIKLAMA)
                 komut31.ExecuteNonQuery()
                 con1.Close()
                 İşlem.Text = "FişNo-TakipNo:" & no & "-" & fisbelgeno
