@@ -165,7 +165,7 @@ Public Class MIKRO_MUHASEBEFIS
                 fishesapkodu = TSATISKDV.Text
                 fisborc = "0"
                 fisalacak = liste.Item(8, i).Value
-                Dim Bolen, TopTutar, Fark As Double
+                Dim Bolen, Fark As Double
                 Bolen = fisalacak / 1.18
                 Fark = fisalacak - Bolen
                 fisalacak = Fark
