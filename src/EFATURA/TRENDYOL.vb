@@ -104,16 +104,13 @@ Public Class TRENDYOL
         kmt.CommandText = "DELETE FROM DSOFT_SFATURAH"
         kmt.ExecuteNonQuery()
 
-        Dim ALTISKIONTIPI, ALTISKITUTARI, BILGI1, BILGI2, AYY, GUNN, ADI1, ADI2, ADI3, ADI4, BRUT, ISK1, ISK2, ISK4, EXACIKLAMA1, EXACIKLAMA2 As String
+        Dim ALTISKIONTIPI, ALTISKITUTARI, BILGI1, EXACIKLAMA1, EXACIKLAMA2 As String
         Dim aciklama As String
 
-        Dim CARIKODU, BELGENO, BELGENO2, TARIH, TCNO, ADISOYADI, ADRES, ILCE, IL, ULKE, EPOSTA, VERGIDAIRESI, VKNO, UNVAN, ACIKLAMA2, GTAYY, GTGUNN, GTSAATT, GTDAKIKAA As String
-        Dim Stk_KO, STOKKODU, STOKADI, BIRIM1, BIRIM2, KATSAYI, KDVORANI, MIKTAR, ISKORAN1, ISKORAN2, ISKORAN3, FIYAT, TUTAR, BIRIMFIYAT, TEVKIFATKODU, YERELKODU, YERELTUTAR, DOVIZKODU, DOVIZFIYATI, KOD, STOKSAHIBI, IRSALIYENO As String
-        Dim aa1, asnd, stok_kod, stokadi12, fiyat_2, birimfiyat_2, tutar_2, kdvorani_2 As String
+        Dim BELGENO, BELGENO2, TARIH, TCNO, ADISOYADI, ADRES, EPOSTA, VERGIDAIRESI, VKNO, ACIKLAMA2, GTAYY, GTGUNN As String
+        Dim STOKKODU, STOKADI, BIRIM1, KDVORANI, MIKTAR, ISKORAN1, ISKORAN2, ISKORAN3, FIYAT, TUTAR As String
         Dim MIKTAR_SAYI, FIYAT_SAYI As Double
         Dim SAYI As Single
-        Dim FINC As String
-        FINC = ""
         ' The counts come from the text boxes filled by OKU; empty text fails the conversion to
         ' Integer.
         For i As Integer = 0 To BelgeSayısı.Text - 1
