@@ -137,7 +137,6 @@ Public Class TRENDYOL
                 VERGIDAIRESI = "0"
                 TCNO = "0"
                 ADRES = ""
-                ADRES = ""
                 ADRES = Mid(ADRES, 1, 60)
                 ACIKLAMA2 = "İLT.VE TİC.A.Ş.YE TEMNİK EDİLMİŞTİR."
                 ACIKLAMA2 = ""
