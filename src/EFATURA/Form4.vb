@@ -98,30 +98,30 @@ Public Class Form4
                 Dim tarih As String = If(liste.Item(0, satir).Value.ToString = "", 0, liste.Item(0, satir).Value)
                 Dim Mak As String = liste.Item(1, satir).Value
                 Dim ünv As String = If(liste.Item(2, satir).Value.ToString = "", 0, liste.Item(2, satir).Value)
-                Dim Sehir As Double
-                Dim Telefon As Double
+                Dim Nakit As Double
+                Dim KrediKarti As Double
 
 
-                Dim Telefonlar As String
-                Dim Sehirler As String
+                Dim KrediKartiMetni As String
+                Dim NakitMetni As String
                 ' Blank Excel cells arrive as DBNull, whose ToString is empty, so they count as 0.
                 ' A cell holding non-numeric text makes the assignment below throw.
                 If liste.Item(3, satir).Value.ToString = "" Then
-                    Sehir = 0
+                    Nakit = 0
                 Else
-                    Sehir = liste.Item(3, satir).Value
+                    Nakit = liste.Item(3, satir).Value
                 End If
 
                 ' Two decimals, with the current culture's separators.
-                Sehirler = Sehir.ToString("N2")
+                NakitMetni = Nakit.ToString("N2")
 
                 If liste.Item(4, satir).Value.ToString = "" Then
-                    Telefon = 0
+                    KrediKarti = 0
                 Else
-                    Telefon = liste.Item(4, satir).Value
+                    KrediKarti = liste.Item(4, satir).Value
                 End If
 
-                Telefonlar = Telefon.ToString("N2")
+                KrediKartiMetni = KrediKarti.ToString("N2")
 
                 e.Graphics.DrawString("TAHSİLAT MAKBUZU", New Font(metin, 20, FontStyle.Regular), New SolidBrush(Color.Black), 500, 45 + sutun)
                 e.Graphics.DrawString("MIBELIO ŞİRKETİ - ALİ ÖRNEK", New Font(metin, 12, FontStyle.Bold), New SolidBrush(Color.Black), 50, 25 + sutun)
@@ -134,14 +134,14 @@ Public Class Form4
                 e.Graphics.DrawString("Sayın ; " + ünv, New Font(metin, 12, FontStyle.Bold), New SolidBrush(Color.Black), 80, 130 + sutun)
 
                 e.Graphics.DrawString("Nakit Tutar" + "       = ", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 180 + sutun)
-                e.Graphics.DrawString(Sehirler + " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 180 + sutun)
+                e.Graphics.DrawString(NakitMetni + " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 180 + sutun)
                 e.Graphics.DrawString("K.Kartı Tutar" + "     = ", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 200 + sutun)
-                e.Graphics.DrawString(Telefonlar + " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 200 + sutun)
+                e.Graphics.DrawString(KrediKartiMetni + " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 200 + sutun)
                 e.Graphics.DrawString("Toplam Tutar" + "      = ", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 220 + sutun)
                 ' + binds tighter than &, so the two amounts are added before " TL." is appended.
                 ' The sum uses default Double formatting, not N2, so 10.5 and 20 print as 30.5
                 ' with the current culture's decimal sign.
-                e.Graphics.DrawString(Sehir + Telefon & " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 220 + sutun)
+                e.Graphics.DrawString(Nakit + KrediKarti & " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 220 + sutun)
                 e.Graphics.DrawString("Yalnız ; yazı ile toplam yazacak", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 240 + sutun)
                 e.Graphics.DrawString("Hesabınıza ALACAK Kaydedilmiştir.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 260 + sutun)
                 e.Graphics.DrawString("Tahsil Eden", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 550, 180 + sutun)
@@ -191,8 +191,8 @@ Public Class Form4
                         Dim Mak As String
                         Dim ünv As String
 
-                        Dim Telefonlar As String
-                        Dim Sehirler As String
+                        Dim KrediKartiMetni As String
+                        Dim NakitMetni As String
 
 
                         If liste.Item(0, satır).Value.ToString = "" Then
@@ -214,24 +214,24 @@ Public Class Form4
                         End If
 
 
-                        Dim Sehir As Double
+                        Dim Nakit As Double
                         If liste.Item(3, satır).Value.ToString = "" Then
-                            Sehir = 0
+                            Nakit = 0
                         Else
-                            Sehir = liste.Item(3, satır).Value
+                            Nakit = liste.Item(3, satır).Value
                         End If
 
-                        Sehirler = Sehir.ToString("N2")
+                        NakitMetni = Nakit.ToString("N2")
 
-                        Dim Telefon As Double
+                        Dim KrediKarti As Double
 
                         If liste.Item(4, satır).Value.ToString = "" Then
-                            Telefon = 0
+                            KrediKarti = 0
                         Else
-                            Telefon = liste.Item(4, satır).Value
+                            KrediKarti = liste.Item(4, satır).Value
                         End If
 
-                        Telefonlar = Telefon.ToString("N2")
+                        KrediKartiMetni = KrediKarti.ToString("N2")
 
 
 
@@ -247,11 +247,11 @@ Public Class Form4
                         e.Graphics.DrawString("Sayın ; " + ünv, New Font(metin, 12, FontStyle.Bold), New SolidBrush(Color.Black), 80, 130 + HangiSayfa)
 
                         e.Graphics.DrawString("Nakit Tutar" + "       = ", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 180 + HangiSayfa)
-                        e.Graphics.DrawString(Sehirler + " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 180 + HangiSayfa)
+                        e.Graphics.DrawString(NakitMetni + " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 180 + HangiSayfa)
                         e.Graphics.DrawString("K.Kartı Tutar" + "     = ", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 200 + HangiSayfa)
-                        e.Graphics.DrawString(Telefonlar + " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 200 + HangiSayfa)
+                        e.Graphics.DrawString(KrediKartiMetni + " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 200 + HangiSayfa)
                         e.Graphics.DrawString("Toplam Tutar" + "      = ", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 220 + HangiSayfa)
-                        e.Graphics.DrawString(Sehir + Telefon & " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 220 + HangiSayfa)
+                        e.Graphics.DrawString(Nakit + KrediKarti & " TL.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 250, 220 + HangiSayfa)
                         e.Graphics.DrawString("Yalnız ; yazı ile toplam yazacak", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 240 + HangiSayfa)
                         e.Graphics.DrawString("Hesabınıza ALACAK Kaydedilmiştir.", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 50, 260 + HangiSayfa)
                         e.Graphics.DrawString("Tahsil Eden", New Font(metin, 10, FontStyle.Regular), New SolidBrush(Color.Black), 550, 180 + HangiSayfa)
