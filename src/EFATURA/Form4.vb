@@ -164,9 +164,9 @@ Public Class Form4
 
             ' The / operator gives a Double, and assigning it to an Integer rounds half to even.
             ' 10 rows give 2.5, stored as 2; 14 rows give 3.5, stored as 4.
-            Dim Gecerlilik As Integer = BelgeSayısı.Text / 4
+            Dim EkSayfaSayisi As Integer = BelgeSayısı.Text / 4
             Dim kactane As Integer
-            For kactane = 1 To Gecerlilik
+            For kactane = 1 To EkSayfaSayisi
                 ' Only the iteration matching the current page draws anything, so the loop acts as
                 ' a lookup from Sayfa to its row range.
                 If Sayfa = 1 + kactane Then
