@@ -177,12 +177,12 @@ Public Class Form1
 
             veri1kod = CStr(liste.Item(0, i).Value)
             veri1ünvan = CStr(liste.Item(1, i).Value)
-            Dim afis As String
+            Dim ay As String
             ' Characters 4-5 of the date text go to Ay and 1-2 go to Gün, so the sheet must give
             ' the date as dd.mm…
-            afis = Mid(veri1ünvan, 4, 2)
-            Dim mal As String
-            mal = Mid(veri1ünvan, 1, 2)
+            ay = Mid(veri1ünvan, 4, 2)
+            Dim gun As String
+            gun = Mid(veri1ünvan, 1, 2)
             veri1adres = liste.Item(2, i).Value.ToString
             ' The account code is SN ID when present. Otherwise it is the tax number left-padded
             ' to 10 digits (1234567 becomes 0001234567), and a T.C. number, when present,
@@ -254,8 +254,8 @@ Public Class Form1
             sorgu1.Parameters.AddWithValue("?", veritop)
             sorgu1.Parameters.AddWithValue("?", veribilgi2)
             sorgu1.Parameters.AddWithValue("?", veri1kod)
-            sorgu1.Parameters.AddWithValue("?", afis)
-            sorgu1.Parameters.AddWithValue("?", mal)
+            sorgu1.Parameters.AddWithValue("?", ay)
+            sorgu1.Parameters.AddWithValue("?", gun)
             sorgu1.Parameters.AddWithValue("?", veri1adres)
             sorgu1.Parameters.AddWithValue("?", veri1ünvan)
             sorgu1.Parameters.AddWithValue("?", veriytip1)
