@@ -269,10 +269,10 @@ Public Class Form1
         Next
 
 
-        Dim veridipapelayews As Double
-        veridipapelayews = 0
-        Dim veridipapelavha As String
-        veridipapelavha = ""
+        Dim veridiptutar As Double
+        veridiptutar = 0
+        Dim veridipfisno As String
+        veridipfisno = ""
         veriytutar1 = 0
         Dim veriyfisno As String
         veriyfisno = ""
@@ -479,13 +479,13 @@ Public Class Form1
                 ' Running total of negative line amounts for the current document, restarted when
                 ' the document number changes. It is rewritten as discount 1 of type T after every
                 ' such row, so the header ends up holding the full sum.
-                If veridipapelavha = verifisno Then
+                If veridipfisno = verifisno Then
                 Else
-                    veridipapelayews = 0
+                    veridiptutar = 0
                 End If
-                veridipapelavha = verifisno
-                veridipapelayews = veridipapelayews + veri2br
-                ısk = CStr(veridipapelayews)
+                veridipfisno = verifisno
+                veridiptutar = veridiptutar + veri2br
+                ısk = CStr(veridiptutar)
                 ısk = ısk.Replace(".", ",")
                 yenisicaklik = CSng(ısk)
                 ısk = yenisicaklik.ToString("N2")
