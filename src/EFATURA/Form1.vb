@@ -143,7 +143,7 @@ Public Class Form1
 
     Private Sub KAYDET_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KAYDET.Click
 
-        Dim veri1kod, veri1ünvan, veri1adres, veriytip1, veriytip2, veritop, veriyek As String
+        Dim veri1kod, veri1ünvan, veri1carikod, veriytip1, veriytip2, veritop, veriyek As String
         Dim veriytutar1 As Double
         Dim verifisno As String
         Dim veritoplamtutar As Double
@@ -183,28 +183,28 @@ Public Class Form1
             ay = Mid(veri1ünvan, 4, 2)
             Dim gun As String
             gun = Mid(veri1ünvan, 1, 2)
-            veri1adres = liste.Item(2, i).Value.ToString
+            veri1carikod = liste.Item(2, i).Value.ToString
             ' The account code is SN ID when present. Otherwise it is the tax number left-padded
             ' to 10 digits (1234567 becomes 0001234567), and a T.C. number, when present,
             ' overrides that. If all three are empty the code stays empty.
             If liste.Item(2, i).Value.ToString = "" Then
                 If liste.Item(6, i).Value.ToString = "" Then
                 Else
-                    veri1adres = liste.Item(6, i).Value
-                    If veri1adres.Length = 9 Then veri1adres = "0" & veri1adres
-                    If veri1adres.Length = 8 Then veri1adres = "00" & veri1adres
-                    If veri1adres.Length = 7 Then veri1adres = "000" & veri1adres
+                    veri1carikod = liste.Item(6, i).Value
+                    If veri1carikod.Length = 9 Then veri1carikod = "0" & veri1carikod
+                    If veri1carikod.Length = 8 Then veri1carikod = "00" & veri1carikod
+                    If veri1carikod.Length = 7 Then veri1carikod = "000" & veri1carikod
 
 
                 End If
 
                 If liste.Item(5, i).Value.ToString = "" Then
                 Else
-                    veri1adres = liste.Item(5, i).Value
+                    veri1carikod = liste.Item(5, i).Value
 
                 End If
             Else
-                veri1adres = liste.Item(2, i).Value.ToString
+                veri1carikod = liste.Item(2, i).Value.ToString
             End If
 
             veri1ünvan = liste.Item(3, i).Value
@@ -256,7 +256,7 @@ Public Class Form1
             sorgu1.Parameters.AddWithValue("?", veri1kod)
             sorgu1.Parameters.AddWithValue("?", ay)
             sorgu1.Parameters.AddWithValue("?", gun)
-            sorgu1.Parameters.AddWithValue("?", veri1adres)
+            sorgu1.Parameters.AddWithValue("?", veri1carikod)
             sorgu1.Parameters.AddWithValue("?", veri1ünvan)
             sorgu1.Parameters.AddWithValue("?", veriytip1)
             sorgu1.Parameters.AddWithValue("?", veriytip2)
