@@ -63,10 +63,10 @@ Public Class MICROS_SATIS
         MsgBox("Hafıza Temizlendi.")
 
         Dim anaYol$ = "C:\EFATURA\Micros.mdb"
-        Dim AccessFilePath$ = "C:\EFATURA\MC\Micros.xml"
+        Dim xmlYolu$ = "C:\EFATURA\MC\Micros.xml"
         Dim anaErisim As Object = CreateObject("Access.Application")
         anaErisim.OpenCurrentDatabase(anaYol, 2) 'Verilen yolu aç
-        anaErisim.ImportXML(AccessFilePath, 2)
+        anaErisim.ImportXML(xmlYolu, 2)
 
 
         'Calling the CloseCurrentDataBase function of the Access 
