@@ -75,7 +75,7 @@ Public Class MICROS_SATIS
         'Calling the Quit procedure
         anaErisim.Quit()
         anaErisim = Nothing
-        ' These counts are set again at 1375, after the grids are bound. KAYDET uses those later
+        ' These counts are set again below, after the grids are bound. KAYDET uses those later
         ' values as its loop bounds.
         BelgeSayısı.Text = liste.Rows.Count
         HareketSayısı.Text = liste2.Rows.Count
@@ -274,8 +274,8 @@ Public Class MICROS_SATIS
             If Tutar >= 1000 And Tutar < 10000 Then Tutar = "           " & Tutar
             If Tutar >= 10000 And Tutar < 100000 Then Tutar = "          " & Tutar
             det8 = liste2.Item(3, Satirno).Value
-            ' Example: a rate of 18 becomes "18.0", which is 4 characters and passes the check at
-            ' 1553.
+            ' Example: a rate of 18 becomes "18.0", which is 4 characters and passes the check
+            ' below.
             det8 = det8 & ".0"
 
             det6 = "0"
