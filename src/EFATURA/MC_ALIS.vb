@@ -33,7 +33,7 @@ Public Class MC_ALIS
         baglanti.Close()
         'HAFIZAYI TEMİZLE
 
-        'BİR ESE DURUMU
+        'BİR MDB DURUMU
         Dim baglanti121 As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\EFATURA\MC.mdb")
         Dim komut121 As New OleDbCommand
         baglanti121.Open()
@@ -51,16 +51,16 @@ Public Class MC_ALIS
 
         baglanti121.Close()
         MsgBox("Hafıza Temizlendi.")
-        'BİR ESE DURUMU
-        'ESE dosyalarındaki yeni verileri ekler kaynak ve hedef ESE dosya yollarını yazınız.
-        Dim ESE_YOLU As String
+        'BİR MDB DURUMU
+        'MDB dosyalarındaki yeni verileri ekler kaynak ve hedef MDB dosya yollarını yazınız.
+        Dim MDB_YOLU As String
         Dim XML_YOLU As String
         Dim access As Object
-        ESE_YOLU = "C:\EFATURA\MC.mdb"
+        MDB_YOLU = "C:\EFATURA\MC.mdb"
         XML_YOLU = "C:\EFATURA\MC\MC.xml"
 
         access = CreateObject("Access.Application")
-        access.OpenCurrentDatabase(ESE_YOLU, 2)
+        access.OpenCurrentDatabase(MDB_YOLU, 2)
         ' ImportXML option 2 appends data into the existing tables. The DELETEs above must run
         ' first, or each read would add to the previous run's rows.
         access.ImportXML(XML_YOLU, 2)
@@ -68,7 +68,7 @@ Public Class MC_ALIS
         access.Quit()
         access = Nothing
 
-        'ESE dosyalarındaki yeni verileri ekler kaynak ve hedef ESE dosya yollarını yazınız.
+        'MDB dosyalarındaki yeni verileri ekler kaynak ve hedef MDB dosya yollarını yazınız.
 
 
         BelgeSayısı.Text = liste.Rows.Count
