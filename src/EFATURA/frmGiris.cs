@@ -266,8 +266,8 @@ namespace EFatura
                     {
                         myConn.Open();
                         SqlCommand myCommand = new SqlCommand(SqlComm, myConn);
-                        myCommand.Parameters.AddWithValue("@KULLANICIADI", (object)EFatura.clsTicariSistem.Sifrele(txtKullaniciAdi.Text) ?? "");
-                        myCommand.Parameters.AddWithValue("@SIFRE", (object)EFatura.clsTicariSistem.Sifrele(txtSifre.Text) ?? "");
+                        myCommand.Parameters.AddWithValue("@KULLANICIADI", EFatura.clsTicariSistem.Sifrele(txtKullaniciAdi.Text) ?? "");
+                        myCommand.Parameters.AddWithValue("@SIFRE", EFatura.clsTicariSistem.Sifrele(txtSifre.Text) ?? "");
                         SqlDataReader dr = myCommand.ExecuteReader();
 
                         double SONUC = 0;
