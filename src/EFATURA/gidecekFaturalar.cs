@@ -110,29 +110,9 @@ namespace EFatura
             }
             sql = sql + " AND NOT EXISTS (SELECT * FROM ZZZ_E_FATURA_DETAYLARI D WHERE D.EVRAKTIPI=@evrakTipi AND D.EVRAKSERI=" + (irsaliyemi ? "B.IRSALIYESERI" : "B.FATURASERI")
                 + " AND D.EVRAKSIRA=" + (irsaliyemi ? "B.IRSALIYESIRA" : "B.FATURASIRA") + " AND D.SIRKETKODU=@sirketKodu) ORDER BY B.TARIH,B.ID";
-            gridListe.DataSource = oku(sql, "@evrakTipi", evrakTipi, "@sirketKodu", frmGiris.sirketKodu);
+            gridListe.DataSource = sistemTanimlamalari.sqlOku(frmGiris.connStringTicariSistem, sql, "@evrakTipi", evrakTipi, "@sirketKodu", frmGiris.sirketKodu);
         }
 
-        // The rows of one query with its parameters given as name, value, ...; an empty table when the database can't answer.
-        private static DataTable oku(string sql, params object[] adDeger)
-        {
-            DataTable tablo = new DataTable();
-            SqlConnection conn = new SqlConnection(frmGiris.connStringTicariSistem);
-            try
-            {
-                SqlCommand sqlComm = new SqlCommand(sql, conn);
-                for (int i = 0; i < adDeger.Length; i += 2)
-                {
-                    sqlComm.Parameters.AddWithValue((string)adDeger[i], adDeger[i + 1] ?? "");
-                }
-                new SqlDataAdapter(sqlComm).Fill(tablo);
-            }
-            catch (SqlException)
-            {
-                conn.Close();
-            }
-            return tablo;
-        }
         #endregion
 
         #region Sending
@@ -146,7 +126,7 @@ namespace EFatura
             DateTime tarih = Convert.ToDateTime(belge["TARIH"]);
             string belgeNo = seri + tarih.Year + sira.ToString("000000000");
             string ettn = Guid.NewGuid().ToString().ToUpper();
-            DataRow musteri = oku("SELECT * FROM MUSTERI WHERE MUSTERIKODU=@musteriKodu", "@musteriKodu", belge["MUSTERIKODU"].ToString()).Rows[0];
+            DataRow musteri = sistemTanimlamalari.sqlOku(frmGiris.connStringTicariSistem, "SELECT * FROM MUSTERI WHERE MUSTERIKODU=@musteriKodu", "@musteriKodu", belge["MUSTERIKODU"].ToString()).Rows[0];
             string xml = irsaliyemi ? irsaliyeXml(belge, musteri, belgeNo, ettn, tarih) : faturaXml(belge, musteri, belgeNo, ettn, tarih);
 
             string klasor = frmGiris.bulunulanDirectory + (irsaliyemi ? "\\GidenIrsaliyeler\\" : "\\GidenFaturalar\\") + frmGiris.sirketKodu;
@@ -216,7 +196,7 @@ namespace EFatura
             // rate -> {taxable amount, VAT}
             SortedDictionary<double, double[]> oranlar = new SortedDictionary<double, double[]>();
             string musteriKodu = belge["MUSTERIKODU"].ToString();
-            foreach (DataRow satir in oku("SELECT * FROM FATURA_SATIRLARI WHERE FATURAID=@id ORDER BY SIRANO", "@id", belge["ID"]).Rows)
+            foreach (DataRow satir in sistemTanimlamalari.sqlOku(frmGiris.connStringTicariSistem, "SELECT * FROM FATURA_SATIRLARI WHERE FATURAID=@id ORDER BY SIRANO", "@id", belge["ID"]).Rows)
             {
                 double miktar = Convert.ToDouble(satir["MIKTAR"]), fiyat = Convert.ToDouble(satir["BIRIMFIYAT"]);
                 double oran = clsTicariSistem.mikrokdvOraniKarsiligi(Convert.ToInt32(satir["VERGINO"]));
@@ -287,7 +267,7 @@ namespace EFatura
                 YuklemeSaati = DateTime.Now.ToString("HH:mm:ss")
             };
             List<clsEIrsaliye.EIrsaliyeKalemler> kalemler = new List<clsEIrsaliye.EIrsaliyeKalemler>();
-            foreach (DataRow satir in oku("SELECT * FROM IRSALIYE_SATIRLARI WHERE IRSALIYEID=@id ORDER BY SIRANO", "@id", belge["ID"]).Rows)
+            foreach (DataRow satir in sistemTanimlamalari.sqlOku(frmGiris.connStringTicariSistem, "SELECT * FROM IRSALIYE_SATIRLARI WHERE IRSALIYEID=@id ORDER BY SIRANO", "@id", belge["ID"]).Rows)
             {
                 kalemler.Add(new clsEIrsaliye.EIrsaliyeKalemler
                 {
