@@ -376,6 +376,7 @@ namespace EFatura
             {
                 frmKurulum frm = new frmKurulum();
                 frm.ShowDialog();
+                cmbSirket.Text = sirketKoduIni;
             }
             else
             {

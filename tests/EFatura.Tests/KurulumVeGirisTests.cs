@@ -107,25 +107,39 @@ namespace EFatura.Tests
         }
 
         [Fact]
-        public void KurulumEfaturaIniyiGirisinOkuduguSiradaYazar()
+        public void IlkAcilistaKurulumEfaturaIniyiYazarOturumKurulumdakiSirkette()
         {
-            string ini = Path.GetDirectoryName(Application.ExecutablePath) + "\\Efatura.ini";
-            string ana = frmGiris.connStringTicariSistemAna, sirket = frmGiris.connStringTicariSistem;
+            string klasor = Path.GetDirectoryName(Application.ExecutablePath), ini = klasor + "\\Efatura.ini";
+            string ana = frmGiris.connStringTicariSistemAna, sirket = frmGiris.connStringTicariSistem, oturum = null;
+            Sema();
+            db.Calistir("INSERT INTO ZZZ_EFATURA_KULLANICILARI (KULLANICIADI, SIFRE, YETKI, SIRKETKODU) VALUES ('ilk', 'i1', 'KULLANICI', 'DEMO')");
+            string[] exeler = { klasor + "\\EFatura.exe", klasor + "\\EFaturaGiris.exe" };   // the update checks read their sizes
+            foreach (string exe in exeler) File.WriteAllText(exe, "");
+            Timer kurulumu = new Timer { Interval = 100 };
+            kurulumu.Tick += (s, e) =>
+            {
+                frmKurulum kurulum = Application.OpenForms.OfType<frmKurulum>().FirstOrDefault();
+                if (kurulum == null) return;
+                kurulumu.Stop();
+                Alan<TextEdit>(kurulum, "txtAnaBaglanti").Text = ana;
+                Alan<TextEdit>(kurulum, "txtSirketBaglanti").Text = sirket;
+                Alan<TextEdit>(kurulum, "txtSirketKodu").Text = "DEMO";
+                Ortam.Cagir(kurulum, "btnKaydet_Click", kurulum, EventArgs.Empty);
+            };
             try
             {
-                using (frmKurulum kurulum = new frmKurulum())
+                frmGiris.connStringTicariSistemAna = frmGiris.connStringTicariSistem = frmGiris.sirketKodu = frmGiris.sirketKoduIni = "";
+                kurulumu.Start();
+                using (frmGiris giris = new frmGiris())
                 {
-                    kurulum.Show();
-                    Alan<TextEdit>(kurulum, "txtAnaBaglanti").Text = ana;
-                    Alan<TextEdit>(kurulum, "txtSirketBaglanti").Text = sirket;
-                    Alan<TextEdit>(kurulum, "txtSirketKodu").Text = "DEMO";
-                    frmGiris.connStringTicariSistemAna = frmGiris.connStringTicariSistem = frmGiris.sirketKodu = "";
-                    Ortam.Cagir(kurulum, "btnKaydet_Click", kurulum, EventArgs.Empty);
+                    Ortam.Cagir(giris, "frmGiris_Load", giris, EventArgs.Empty);
+                    Alan<TextEdit>(giris, "txtKullaniciAdi").Text = "ilk";
+                    Alan<TextEdit>(giris, "txtSifre").Text = "i1";
+                    Calistir(() => Ortam.Cagir(giris, "btnGiris_Click", giris, EventArgs.Empty), menu => oturum = frmGiris.sirketKodu);
                 }
-                Assert.Equal(sirket, frmGiris.connStringTicariSistem);
-                Assert.Equal("DEMO", frmGiris.sirketKoduIni);
+                Assert.Equal("DEMO", oturum);
 
-                frmGiris.connStringTicariSistemAna = frmGiris.connStringTicariSistem = frmGiris.sirketKoduIni = "";
+                frmGiris.connStringTicariSistemAna = frmGiris.connStringTicariSistem = frmGiris.sirketKodu = frmGiris.sirketKoduIni = "";
                 using (frmGiris giris = new frmGiris()) Ortam.Cagir(giris, "iniDosyasiOku", ini);
                 Assert.Equal(ana, frmGiris.connStringTicariSistemAna);
                 Assert.Equal(sirket, frmGiris.connStringTicariSistem);
@@ -134,7 +148,9 @@ namespace EFatura.Tests
             }
             finally
             {
+                kurulumu.Dispose();
                 File.Delete(ini);
+                foreach (string exe in exeler) File.Delete(exe);
                 db.Baglan();
                 frmGiris.sirketKodu = "DEMO";
             }
