@@ -19,6 +19,16 @@ Public Class TransferToolsTests
         Return String.Join("|", Enumerable.Range(0, grid.ColumnCount).Select(Function(c) grid.Item(c, row).Value))
     End Function
 
+    ' Four-digit quantities, prices and totals keep their field widths: the first line gets quantity 1200 and
+    ' price 2.50, the second price 1250.75, then KAYDET.
+    Private Shared Sub SaveFourDigitValues(form As Form, lines As DataGridView, quantityColumn As Integer, priceColumn As Integer)
+        lines.Item(quantityColumn, 0).Value = 1200
+        lines.Item(priceColumn, 0).Value = "2.50"
+        lines.Item(priceColumn, 1).Value = "1250.75"
+        JetForm1Tests.Press(form, "KAYDET")
+        form.Close()
+    End Sub
+
     <Fact>
     Public Sub McOkuClearsMcMdbAndImportsTheXmlExport()
         Using data As New SampleFolder()
@@ -33,16 +43,11 @@ Public Class TransferToolsTests
         End Using
     End Sub
 
-    ' Four-digit quantities, prices and totals keep their field widths.
     <Fact>
     Public Sub McKaydetStagesHeadersAndLinesWithoutTheNegativeOne()
         Using data As New SampleFolder()
             Dim form = Ran(Of Global.EFATURA.MC_ALIS)("OKU")
-            form.liste2.Item(13, 0).Value = 1200
-            form.liste2.Item(12, 0).Value = "2.50"
-            form.liste2.Item(12, 1).Value = "1250.75"
-            JetForm1Tests.Press(form, "KAYDET")
-            form.Close()
+            SaveFourDigitValues(form, form.liste2, 13, 12)
             Assert.Equal({"Stok kodu MC programında yazılmayan ürün bulundu.Kodu tanımlayıp tekrar aktarmanızı öneririz.STOK=DOMATES",
                           "Kayıt işlemi yapıldı."}, data.Messages.Skip(2))
             Assert.Equal({"MCA2021000101|02|24|320 01 005|ANADOLU GIDA SANAYİ VE TİCARET|.|.|ANADOLU GIDA SANAYİ VE TİCARET|12345678901|G|0|0",
@@ -107,16 +112,11 @@ Public Class TransferToolsTests
         End Using
     End Sub
 
-    ' As for MC, four-digit values keep their field widths.
     <Fact>
     Public Sub MicrosKaydetStagesSalesWithTheDefaultAccount()
         Using data As New SampleFolder()
             Dim form = Ran(Of Global.EFATURA.MICROS_SATIS)("OKU")
-            form.liste2.Item(17, 0).Value = 1200
-            form.liste2.Item(16, 0).Value = "2.50"
-            form.liste2.Item(16, 1).Value = "1250.75"
-            JetForm1Tests.Press(form, "KAYDET")
-            form.Close()
+            SaveFourDigitValues(form, form.liste2, 17, 16)
             Assert.Equal({"Stok kodu Micros programında yazılmayan ürün bulundu.Kodu tanımlayıp tekrar aktarmanızı öneririz.STOK=GÜNÜN ÇORBASI",
                           "Kayıt işlemi yapıldı."}, data.Messages.Skip(2))
             Assert.Equal({"MIC0001|02|24|120 05 001|YILDIZ OTELCİLİK LTD. ŞTİ.", "MIC0002|02|24|120 0 000|MASA 7 PERAKENDE"},
